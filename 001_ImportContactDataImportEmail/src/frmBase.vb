@@ -7,6 +7,9 @@ Public Class frmBase
 		InitializeComponent()
 
 		'在 InitializeComponent() 呼叫之後加入任何初始設定
+		' The pages are laid out in pixels for their design font; Mono's default font would
+		' rescale them through AutoScaleBaseSize.
+		Me.AutoScale = False
 	End Sub
 
 #Region "變數"

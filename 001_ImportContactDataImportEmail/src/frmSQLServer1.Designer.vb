@@ -1,5 +1,5 @@
 Partial Class frmSQLServer1
-    Inherits ImportBase.frmBase
+    Inherits ImportContactData.ImportEmail.frmBase
 
     'Form overrides dispose to clean up the component list.
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

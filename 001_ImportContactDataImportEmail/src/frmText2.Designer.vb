@@ -1,5 +1,5 @@
 Partial Class frmText2
-    Inherits ImportContactData.frmBase
+    Inherits ImportContactData.ImportEmail.frmBase
 
 #Region " Windows 窗體設計工具產生的程式碼 "
 

@@ -9,7 +9,7 @@ Imports System.Data.SqlClient
 ''' column, where 0 means the field is not mapped.
 ''' </summary>
 Public Class frmText2
-    Inherits ImportContactData.frmBase
+    Inherits ImportContactData.ImportEmail.frmBase
 
     Private _FilePath As String
     Private _QuoteText As Char

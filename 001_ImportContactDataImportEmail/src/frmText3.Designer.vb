@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmText3
-    Inherits ImportContactData.frmBase
+    Inherits ImportContactData.ImportEmail.frmBase
 
     'Form 覆寫 Dispose 以清除元件清單。
     <System.Diagnostics.DebuggerNonUserCode()> _
