@@ -6,6 +6,7 @@ Namespace Global.Infragistics.Win
         Public Property BackColor As Color
         Public Property BackColor2 As Color
         Public Property Image As Object
+        Public Property Cursor As Cursor
     End Class
 
 End Namespace
@@ -102,6 +103,7 @@ Namespace Global.Infragistics.Win.UltraWinTabControl
         Public Property Style As UltraTabControlStyle
 
         Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Tabs = New UltraTabsCollection(Me)
             _header.WrapContents = False
             Controls.Add(_header)
