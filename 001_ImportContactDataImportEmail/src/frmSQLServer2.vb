@@ -86,6 +86,12 @@ Public Class frmSQLServer2
         SetInfo.Fax = Drv.Row.Item(0).ToString
         Drv = cboIM.SelectedItem
         SetInfo.IM = Drv.Row.Item(0).ToString
+        Drv = cboICQ.SelectedItem
+        SetInfo.ICQ = Drv.Row.Item(0).ToString
+        Drv = cboMSN.SelectedItem
+        SetInfo.MSN = Drv.Row.Item(0).ToString
+        Drv = cboYahoo.SelectedItem
+        SetInfo.Yahoo = Drv.Row.Item(0).ToString
 
         ' cbxTable rows are (id, name), so Item(1) stores the table's name, while the column
         ' lookup uses the id in Item(0).

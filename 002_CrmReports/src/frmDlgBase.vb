@@ -3,7 +3,7 @@ Imports QCRMBase
 Imports QCRMPub
 Imports QCRMDBDAL
 
-Partial Class frmDlgBase
+Partial Public Class frmDlgBase
 
     Public Sub New()
         MyBase.New()

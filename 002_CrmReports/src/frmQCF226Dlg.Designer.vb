@@ -1,4 +1,4 @@
-Imports RALNOVANBase
+Imports QCRMBase
 
 Partial Public Class frmQCF226Dlg
     Inherits PrintFormBase
@@ -16,13 +16,13 @@ Partial Public Class frmQCF226Dlg
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents cboChnName As RALNOVANBase.ucDropButton
+    Friend WithEvents cboChnName As QCRMBase.ucDropButton
     Friend WithEvents txPersonName As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents txEndID As System.Windows.Forms.TextBox
     Friend WithEvents txBegID As System.Windows.Forms.TextBox
-    Friend WithEvents cboEndPersonID As RALNOVANBase.ucDropButton
-    Friend WithEvents cboBegPersonID As RALNOVANBase.ucDropButton
+    Friend WithEvents cboEndPersonID As QCRMBase.ucDropButton
+    Friend WithEvents cboBegPersonID As QCRMBase.ucDropButton
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents lbCustomerID As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
@@ -37,13 +37,13 @@ Partial Public Class frmQCF226Dlg
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmQCF226Dlg))
-        Me.cboChnName = New RALNOVANBase.ucDropButton
+        Me.cboChnName = New QCRMBase.ucDropButton
         Me.txPersonName = New System.Windows.Forms.TextBox
         Me.Label5 = New System.Windows.Forms.Label
         Me.txEndID = New System.Windows.Forms.TextBox
         Me.txBegID = New System.Windows.Forms.TextBox
-        Me.cboEndPersonID = New RALNOVANBase.ucDropButton
-        Me.cboBegPersonID = New RALNOVANBase.ucDropButton
+        Me.cboEndPersonID = New QCRMBase.ucDropButton
+        Me.cboBegPersonID = New QCRMBase.ucDropButton
         Me.Label2 = New System.Windows.Forms.Label
         Me.lbCustomerID = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label

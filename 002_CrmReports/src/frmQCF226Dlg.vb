@@ -1,6 +1,6 @@
 Imports QCRMDBDAL
-Imports RALNOVANPub
-Imports RALNOVANBase
+Imports QCRMPub
+Imports QCRMBase
 
 Partial Public Class frmQCF226Dlg
 

@@ -1,4 +1,4 @@
-Partial Class frmSOLRIVAN301
+Partial Class frmQCF301
     Inherits System.Windows.Forms.Form
 
 #Region " Windows 窗体设计器生成的代码 "
@@ -24,7 +24,7 @@ Partial Class frmSOLRIVAN301
     '可以使用 Windows 窗体设计器修改它。
     '不要使用代码编辑器修改它。
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmSOLRIVAN301))
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmQCF301))
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Panel1.SuspendLayout()
@@ -49,7 +49,7 @@ Partial Class frmSOLRIVAN301
         Me.Panel1.Size = New System.Drawing.Size(210, 143)
         Me.Panel1.TabIndex = 1
         '
-        'frmSOLRIVAN301
+        'frmQCF301
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 15)
         Me.BackColor = System.Drawing.Color.Lavender
@@ -59,7 +59,7 @@ Partial Class frmSOLRIVAN301
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmSOLRIVAN301"
+        Me.Name = "frmQCF301"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "查看名片"
         Me.Panel1.ResumeLayout(False)

@@ -1,4 +1,4 @@
-Partial Public Class frmSOLRIVAN301
+Partial Public Class frmQCF301
     Inherits System.Windows.Forms.Form
 
 #Region " Windows 窗体设计器生成的代码 "

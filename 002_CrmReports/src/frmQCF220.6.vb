@@ -5,7 +5,7 @@ Imports QCRMBase.frmMessage
 Imports Infragistics.Win
 Imports Infragistics.Win.UltraWinTree
 
-Partial Public Class frmSOLRIVAN220
+Partial Public Class frmQCF220
     Inherits QCRMBase.frmBase
 
 #Region "制單面"
@@ -70,15 +70,15 @@ Partial Public Class frmSOLRIVAN220
                         Recno = bmMaster.Position
                         ' The stored row is read at the binding position. If PersonID is null
                         ' there, txOldData stays unset and the comparison below never matches.
-                        If Not dsSOLRIVAN220.Tables("SOLRIVAN220").Rows(Recno)("PersonID") Is DBNull.Value Then
-                            txOldData = UCase(dsSOLRIVAN220.Tables("SOLRIVAN220").Rows(Recno)("PersonID")).ToString.Trim
+                        If Not dsQCF220.Tables("QCF220").Rows(Recno)("PersonID") Is DBNull.Value Then
+                            txOldData = UCase(dsQCF220.Tables("QCF220").Rows(Recno)("PersonID")).ToString.Trim
                         End If
                         If txTmpData = txOldData Then
                             Exit Sub
                         End If
                     End If
                     ' A False result from CheckDuplicate is treated as a duplicate ID.
-                    If Not objSOLRIVAN220.CheckDuplicate(txTmpData) Then
+                    If Not objQCF220.CheckDuplicate(txTmpData) Then
                         ShowErrorMessage("人員編號輸入重覆")
                         ' Outside append mode the whole row edit is rolled back. In append mode
                         ' only the typed ID is cleared.
@@ -136,7 +136,7 @@ Partial Public Class frmSOLRIVAN220
                             ' That year is a leap year, so a 29 February birthday still parses.
                             ' Example: 1985/3/25 becomes 2000/3/25, which falls in 3/21 to 4/20
                             ' and selects index 2.
-                            d1 = CDate("2000" & "/" & Month(CDate(txBirthday.Text)) & "/" & Day(CDate(txBirthday.Text)))
+                            d1 = CDate("2000" & "/" & Month(CDate(txBirthday.Text)) & "/" & DateAndTime.Day(CDate(txBirthday.Text)))
 
                             ' The ranges run in calendar order and leave no gaps.
                             ' cboConstellation's items must be listed in this same order, with
@@ -208,8 +208,8 @@ Partial Public Class frmSOLRIVAN220
             ' label as it is.
             If CurrActionMode <> FormActionMode.AppendData Then
                 '判斷資料是否存在
-                If Not dsSOLRIVAN220.Tables(0).Rows(Recno)(strKeyName) Is DBNull.Value Then
-                    txTempName = dsSOLRIVAN220.Tables(0).Rows(Recno)(strKeyName)
+                If Not dsQCF220.Tables(0).Rows(Recno)(strKeyName) Is DBNull.Value Then
+                    txTempName = dsQCF220.Tables(0).Rows(Recno)(strKeyName)
                     txTempName = txTempName.ToUpper
                 End If
                 '與原資料相同時,
@@ -378,12 +378,12 @@ Partial Public Class frmSOLRIVAN220
         currcbo = sender
         If currcbo.DataSource Is Nothing Then
             ' Substring(3) strips the "cbo" prefix, so cboCompanyName asks for "CompanyName". The
-            ' returned DataSet needs a SOLRIVAN220 table with a column of that name.
+            ' returned DataSet needs a QCF220 table with a column of that name.
             Dim s As String = currcbo.Name.Substring(3)
             Dim ds As New DataSet
-            ds = objSOLRIVAN220.CreateDs(s)
+            ds = objQCF220.CreateDs(s)
             currcbo.DataSource = ds
-            currcbo.ValueMember = "SOLRIVAN220." & s
+            currcbo.ValueMember = "QCF220." & s
         End If
     End Sub
 
@@ -401,18 +401,18 @@ Partial Public Class frmSOLRIVAN220
 
     Private Sub RefreshGrid()
         ' Only the grids of the visible tab (3, 4 or 5) are reloaded when the record moves.
-        ' LoadSOLRIVAN221 runs for every record.
+        ' LoadQCF221 runs for every record.
         If ucTab.SelectedTab.Index = 3 Then
-            LoadSOLRIVAN302()
+            LoadQCF302()
         End If
         If ucTab.SelectedTab.Index = 4 Then
-            LoadSOLRIVAN303()
-            LoadSOLRIVAN305()
+            LoadQCF303()
+            LoadQCF305()
         End If
         If ucTab.SelectedTab.Index = 5 Then
-            LoadSOLRIVAN304()
+            LoadQCF304()
         End If
-        LoadSOLRIVAN221()
+        LoadQCF221()
     End Sub
 
     Private Sub ucTab_SelectedTabChanged(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinTabControl.SelectedTabChangedEventArgs) Handles ucTab.SelectedTabChanged
@@ -422,12 +422,12 @@ Partial Public Class frmSOLRIVAN220
         Else
             Select Case ucTab.SelectedTab.Index
                 Case 3
-                    LoadSOLRIVAN302()
+                    LoadQCF302()
                 Case 4
-                    LoadSOLRIVAN303()
-                    LoadSOLRIVAN305()
+                    LoadQCF303()
+                    LoadQCF305()
                 Case 5
-                    LoadSOLRIVAN304()
+                    LoadQCF304()
             End Select
         End If
     End Sub
@@ -437,8 +437,8 @@ Partial Public Class frmSOLRIVAN220
         txDeadDate.Enabled = chkIsDead.Checked
     End Sub
 
-    Private Sub butSOLRIVAN241B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butSOLRIVAN241B.Click, butSOLRIVAN262.Click, butSOLRIVAN272.Click
-        ' Substring(3) strips "but", so butSOLRIVAN262 yields "SOLRIVAN262", exposed through
+    Private Sub butQCF241B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butQCF241B.Click, butQCF262.Click, butQCF272.Click
+        ' Substring(3) strips "but", so butQCF262 yields "QCF262", exposed through
         ' ReportName. Every button in this Handles list must be an UltraButton named this way.
         _ReportName = CType(sender, Infragistics.Win.Misc.UltraButton).Name.Substring(3)
         Dim r As New ReportForm(Me)
@@ -511,7 +511,7 @@ Partial Public Class frmSOLRIVAN220
         Dim UcAppear3 As New Infragistics.Win.Appearance
         Dim UcAppear4 As New Infragistics.Win.Appearance
         Dim ds As New DataSet
-        ds = objSOLRIVAN220.GetAuthorization
+        ds = objQCF220.GetAuthorization
 
         UcAppear1.Image = 1
         UcAppear2.Image = 0
@@ -669,7 +669,7 @@ Partial Public Class frmSOLRIVAN220
 
 #Region "activated"
 
-    Private Sub frmSOLRIVAN220_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmQCF220_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' The parent MDI form hands over a person ID once. It must be a QCRMBase.MDIFormBase, or
         ' the cast throws.
         Dim currPersonID As String = CType(Me.ParentForm, QCRMBase.MDIFormBase).PersonID '記錄啟動本作業的編號

@@ -1,0 +1,386 @@
+Namespace Global.QCRMBase
+
+    ''' <summary>
+    ''' The data-maintenance form: a toolbar over the action modes. The form loads its data set in
+    ''' RunLoadData and hands it over through InitDataAccessObject; the toolbar then adds, edits,
+    ''' deletes, saves, cancels and moves through the binding manager of that table, calling the
+    ''' form's hooks, and saves through the form's IDAL object.
+    ''' </summary>
+    Public Class frmBase
+        Inherits Form
+
+        Private WithEvents tbrAction As New ToolStrip
+        Private WithEvents bmBase As BindingManagerBase
+        Private _CurrActionMode As FormActionMode = FormActionMode.NoData
+        Private dsBase As DataSet
+        Private strTableName As String
+        Private objDAL As QBOSSIDAL.IDAL
+        Public Sub New()
+            tbrAction.GripStyle = ToolStripGripStyle.Hidden
+            tbrAction.AutoSize = False
+            tbrAction.Height = 29
+            tbrAction.Dock = DockStyle.Top
+            For Each strButton As String In New String() {"Query:查詢", "Add:新增", "Edit:修改", "Delete:刪除", "Save:儲存", "Cancel:取消", _
+                                                          "First:首筆", "Previous:上筆", "Next:下筆", "Last:末筆", "Print:列印", "Exit:離開"}
+                Dim tbButton As New ToolStripButton(strButton.Split(":"c)(1))
+                tbButton.Name = strButton.Split(":"c)(0)
+                tbrAction.Items.Add(tbButton)
+            Next
+            Me.Controls.Add(tbrAction)
+            Me.BindingContext = New FormBindingContext
+        End Sub
+
+        ''' <summary>
+        ''' The form's binding context, where a list control bound to the form's table shares the
+        ''' table's binding manager.
+        ''' </summary>
+        Private Class FormBindingContext
+            Inherits BindingContext
+
+            Friend Sub Share(ByVal Table As DataTable, ByVal Manager As BindingManagerBase)
+                AddCore(Table, Manager)
+            End Sub
+        End Class
+
+        ''' <summary>
+        ''' Binds the combo boxes given the data set and "table.column" members to the table itself,
+        ''' as Mono's list controls take no table from the members; the form's own table keeps its
+        ''' binding manager, so picking there still moves the form.
+        ''' </summary>
+        Private Sub BindListControls(ByVal Container As Control, ByVal ds As DataSet)
+            For Each ctl As Control In Container.Controls
+                Dim cbo As ComboBox = TryCast(ctl, ComboBox)
+                If cbo IsNot Nothing AndAlso cbo.DataSource Is ds AndAlso cbo.ValueMember.Contains(".") Then
+                    Dim strTable As String = cbo.ValueMember.Split("."c)(0)
+                    Dim strDisplay As String = If(cbo.DisplayMember = "", cbo.ValueMember, cbo.DisplayMember)
+                    Dim strValue As String = cbo.ValueMember.Split("."c)(1)
+                    cbo.DataSource = Nothing
+                    cbo.DisplayMember = strDisplay.Substring(strDisplay.IndexOf(".") + 1)
+                    cbo.ValueMember = strValue
+                    cbo.DataSource = ds.Tables(strTable)
+                End If
+                BindListControls(ctl, ds)
+            Next
+        End Sub
+
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            MyBase.OnLoad(e)
+            RunLoadData()
+        End Sub
+
+#Region "Hooks of the forms"
+
+        Protected Overridable Sub RunLoadData()
+        End Sub
+
+        Protected Overridable Sub RunLookupData()
+        End Sub
+
+        Protected Overridable Sub RunPrintReport()
+        End Sub
+
+        Protected Overridable Sub RunControlEnabled()
+        End Sub
+
+        Protected Overridable Sub RunBeforeAdd()
+        End Sub
+
+        Protected Overridable Sub RunAfterAdd()
+        End Sub
+
+        Protected Overridable Sub RunBeforeModify()
+        End Sub
+
+        Protected Overridable Function BeforeUpdateToDataBase() As Boolean
+            Return True
+        End Function
+
+        Protected Overridable Sub RunAfterUpdate()
+        End Sub
+
+        Protected Overridable Sub RunAfterCancel()
+        End Sub
+
+        Protected Overridable Sub RunAfterMove()
+        End Sub
+
+        Protected Overridable Sub ShowMessageNoNullAllowed(ByVal ColumnID As String)
+            ShowMessage(ColumnID & " 不允許空白!!", MessageBoxIcon.Warning)
+        End Sub
+
+#End Region
+
+#Region "Action modes"
+
+        Protected ReadOnly Property CurrActionMode() As FormActionMode
+            Get
+                Return _CurrActionMode
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Takes the form's data set, table and data access object, and shows the first row.
+        ''' </summary>
+        Protected Sub InitDataAccessObject(ByVal ds As DataSet, ByVal TableName As String, ByVal DAL As QBOSSIDAL.IDAL)
+            dsBase = ds
+            strTableName = TableName
+            objDAL = DAL
+            bmBase = Me.BindingContext(ds, TableName)
+            CType(Me.BindingContext, FormBindingContext).Share(ds.Tables(TableName), bmBase)
+            BindListControls(Me, ds)
+            ChangeActionMode(ModeOfData(FormActionMode.NoData))
+        End Sub
+
+        ''' <summary>
+        ''' Sets the mode, the toolbar and the form's controls. Without a mode, a row just written
+        ''' goes on being edited.
+        ''' </summary>
+        Protected Sub ChangeActionMode(Optional ByVal NewMode As FormActionMode = FormActionMode.Edit)
+            _CurrActionMode = NewMode
+            SetBindingUpdate(NewMode = FormActionMode.Add Or NewMode = FormActionMode.Edit)
+            SetButtonState()
+            RunControlEnabled()
+        End Sub
+
+        ''' <summary>
+        ''' While adding or editing, the bound controls write into the row as they change, so the row
+        ''' holds what they show whenever the form ends its edit; otherwise they only show the row.
+        ''' </summary>
+        Private Sub SetBindingUpdate(ByVal Editing As Boolean)
+            If bmBase Is Nothing Then Exit Sub
+            For Each objBinding As Binding In bmBase.Bindings
+                objBinding.DataSourceUpdateMode = If(Editing, DataSourceUpdateMode.OnPropertyChanged, DataSourceUpdateMode.Never)
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' The row takes what every bound control holds, as ending an edit does.
+        ''' </summary>
+        Private Sub WriteControlValues()
+            For Each objBinding As Binding In bmBase.Bindings
+                objBinding.WriteValue()
+            Next
+        End Sub
+
+        Private Function ModeOfData(ByVal EmptyMode As FormActionMode) As FormActionMode
+            If bmBase Is Nothing OrElse bmBase.Count = 0 Then Return EmptyMode
+            Return FormActionMode.Browse
+        End Function
+
+        Private Sub SetButtonState()
+            Dim blnBrowse As Boolean = (_CurrActionMode = FormActionMode.Browse)
+            Dim blnEditing As Boolean = (_CurrActionMode = FormActionMode.Add Or _CurrActionMode = FormActionMode.Edit)
+            Dim blnIdle As Boolean = blnBrowse Or _CurrActionMode = FormActionMode.NoData Or _CurrActionMode = FormActionMode.NoDataAfterDeleteData
+            Dim intPosition As Integer = If(bmBase Is Nothing, -1, bmBase.Position)
+            Dim intCount As Integer = If(bmBase Is Nothing, 0, bmBase.Count)
+
+            tbrAction.Items("Query").Enabled = blnIdle
+            tbrAction.Items("Add").Enabled = blnIdle
+            tbrAction.Items("Edit").Enabled = blnBrowse
+            tbrAction.Items("Delete").Enabled = blnBrowse
+            tbrAction.Items("Save").Enabled = blnEditing
+            tbrAction.Items("Cancel").Enabled = blnEditing
+            tbrAction.Items("First").Enabled = blnBrowse And intPosition > 0
+            tbrAction.Items("Previous").Enabled = blnBrowse And intPosition > 0
+            tbrAction.Items("Next").Enabled = blnBrowse And intPosition < intCount - 1
+            tbrAction.Items("Last").Enabled = blnBrowse And intPosition < intCount - 1
+            tbrAction.Items("Print").Enabled = blnIdle
+        End Sub
+
+        Private Sub bmBase_PositionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles bmBase.PositionChanged
+            SetButtonState()
+        End Sub
+
+        ''' <summary>
+        ''' Hides toolbar buttons. The toolbar has no master-detail buttons, so MasterDetail hides none.
+        ''' </summary>
+        Protected Sub InitButtonHide(ByVal HideButtons As ButtonType)
+            tbrAction.Items("Query").Visible = Not ((HideButtons And ButtonType.QueryButton) = ButtonType.QueryButton)
+            tbrAction.Items("Delete").Visible = Not ((HideButtons And ButtonType.DeleteButton) = ButtonType.DeleteButton)
+        End Sub
+
+#End Region
+
+#Region "Toolbar actions"
+
+        Private Sub tbrAction_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles tbrAction.ItemClicked
+            RunAction(e.ClickedItem.Name)
+        End Sub
+
+        ''' <summary>
+        ''' Runs a toolbar action by its button name: Query, Add, Edit, Delete, Save, Cancel, First,
+        ''' Previous, Next, Last, Print or Exit.
+        ''' </summary>
+        Public Sub RunAction(ByVal ActionName As String)
+            If Not tbrAction.Items(ActionName).Enabled Then Exit Sub
+            Select Case ActionName
+                Case "Query"
+                    ChangeActionMode(FormActionMode.Query)
+                    RunLookupData()
+                    If _CurrActionMode = FormActionMode.Query Then ChangeActionMode(ModeOfData(FormActionMode.NoData))
+                Case "Add"
+                    RunBeforeAdd()
+                    bmBase.AddNew()
+                    ChangeActionMode(FormActionMode.Add)
+                    RunAfterAdd()
+                Case "Edit"
+                    RunBeforeModify()
+                    ChangeActionMode(FormActionMode.Edit)
+                Case "Delete"
+                    DeleteData()
+                Case "Save"
+                    SaveData()
+                Case "Cancel"
+                    SetBindingUpdate(False)
+                    bmBase.CancelCurrentEdit()
+                    dsBase.Tables(strTableName).RejectChanges()
+                    ChangeActionMode(ModeOfData(FormActionMode.NoData))
+                    RunAfterCancel()
+                Case "First"
+                    MoveTo(0)
+                Case "Previous"
+                    MoveTo(bmBase.Position - 1)
+                Case "Next"
+                    MoveTo(bmBase.Position + 1)
+                Case "Last"
+                    MoveTo(bmBase.Count - 1)
+                Case "Print"
+                    RunPrintReport()
+                Case "Exit"
+                    Me.Close()
+            End Select
+        End Sub
+
+        Private Sub SaveData()
+            Try
+                WriteControlValues()
+                bmBase.EndCurrentEdit()
+                If Not BeforeUpdateToDataBase() Then Exit Sub
+                If objDAL.Update(dsBase) Then
+                    dsBase.AcceptChanges()
+                    ChangeActionMode(ModeOfData(FormActionMode.NoData))
+                    RunAfterUpdate()
+                End If
+            Catch ex As NoNullAllowedException
+                ShowMessageNoNullAllowed(ex.Message.Split("'"c)(1))
+            Catch ex As Exception
+                ShowErrorMessage(ex.Message)
+            End Try
+        End Sub
+
+        Private Sub DeleteData()
+            ChangeActionMode(FormActionMode.Delete)
+            If ShowMessage("確定要刪除此筆資料?", MessageBoxIcon.Question, MessageBoxButtons.YesNo) = DialogResult.Yes Then
+                Try
+                    bmBase.RemoveAt(bmBase.Position)
+                    If objDAL.Update(dsBase) Then
+                        dsBase.AcceptChanges()
+                        ChangeActionMode(ModeOfData(FormActionMode.NoDataAfterDeleteData))
+                        RunAfterUpdate()
+                        AfterMoveTree()
+                        Exit Sub
+                    End If
+                Catch ex As Exception
+                    ShowErrorMessage(ex.Message)
+                End Try
+                dsBase.Tables(strTableName).RejectChanges()
+            End If
+            ChangeActionMode(ModeOfData(FormActionMode.NoData))
+        End Sub
+
+        Private Sub MoveTo(ByVal Position As Integer)
+            MoveTree()
+            bmBase.Position = Position
+            AfterMoveTree()
+        End Sub
+
+        ''' <summary>
+        ''' Before a move: the current row takes what its controls hold.
+        ''' </summary>
+        Protected Sub MoveTree()
+            If _CurrActionMode = FormActionMode.Add Or _CurrActionMode = FormActionMode.Edit Then
+                WriteControlValues()
+                bmBase.EndCurrentEdit()
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' After a move: the form follows the new row and the toolbar its position.
+        ''' </summary>
+        Protected Sub AfterMoveTree()
+            RunAfterMove()
+            SetButtonState()
+        End Sub
+
+#End Region
+
+#Region "Helpers"
+
+        Protected Function ShowMessage(ByVal Message As String, ByVal Icon As MessageBoxIcon, Optional ByVal Buttons As MessageBoxButtons = MessageBoxButtons.OK) As DialogResult
+            Return MessageBox.Show(Message, "訊息", Buttons, Icon)
+        End Function
+
+        Protected Sub ShowErrorMessage(ByVal Message As String)
+            MessageBox.Show(Message, "錯誤", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Sub
+
+        ''' <summary>
+        ''' The controls placed directly on the container are editable only while adding or editing:
+        ''' text boxes turn read-only, combo boxes, date pickers and check boxes disabled.
+        ''' </summary>
+        Protected Sub SetControlEnabled(ByVal Container As Control)
+            Dim blnEditing As Boolean = (_CurrActionMode = FormActionMode.Add Or _CurrActionMode = FormActionMode.Edit)
+            For Each ctl As Control In Container.Controls
+                If TypeOf ctl Is TextBox Then
+                    CType(ctl, TextBox).ReadOnly = Not blnEditing
+                ElseIf TypeOf ctl Is ComboBox OrElse TypeOf ctl Is DateTimePicker OrElse TypeOf ctl Is CheckBox Then
+                    ctl.Enabled = blnEditing
+                End If
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' A grid here only shows and picks rows.
+        ''' </summary>
+        Protected Sub SetGridUIFormat(ByVal Grid As DataGrid)
+            Grid.ReadOnly = True
+            Grid.CaptionVisible = False
+            Grid.BackgroundColor = Color.White
+        End Sub
+
+        ''' <summary>
+        ''' Every text box in the container selects its whole text when entered.
+        ''' </summary>
+        Protected Sub SetTextBoxSelectionLength(ByVal Container As Control)
+            For Each ctl As Control In Container.Controls
+                If TypeOf ctl Is TextBox Then
+                    AddHandler ctl.Enter, Sub(sender As Object, e As EventArgs) CType(sender, TextBox).SelectAll()
+                ElseIf ctl.HasChildren Then
+                    SetTextBoxSelectionLength(ctl)
+                End If
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' Opens the CRM form of the key (frm + key), as a child of this form's MDI parent.
+        ''' </summary>
+        Protected Sub ToOpenForm(ByVal FormKey As String)
+            Dim typForm As Type = Me.GetType.Assembly.GetType(GetType(frmBase).Assembly.GetName.Name & ".frm" & FormKey)
+            If typForm Is Nothing Then
+                ShowMessage("無此作業: " & FormKey, MessageBoxIcon.Information)
+                Exit Sub
+            End If
+            Dim frm As Form = CType(Activator.CreateInstance(typForm), Form)
+            If Me.MdiParent Is Nothing Then
+                frm.ShowDialog()
+            Else
+                frm.MdiParent = Me.MdiParent
+                frm.Show()
+            End If
+        End Sub
+
+#End Region
+
+    End Class
+
+End Namespace
