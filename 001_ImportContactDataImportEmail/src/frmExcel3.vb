@@ -191,13 +191,13 @@ Public Class frmExcel3
             Else
                 dr(14) = ""
             End If
-            If IntHomeAddress >= 0 Then
-                dr(15) = data.Rows(i)(IntHomeAddress)
+            If IntPost3 >= 0 Then
+                dr(15) = data.Rows(i)(IntPost3)
             Else
                 dr(15) = ""
             End If
-            If IntPost3 >= 0 Then
-                dr(16) = data.Rows(i)(IntPost3)
+            If IntHomeAddress >= 0 Then
+                dr(16) = data.Rows(i)(IntHomeAddress)
             Else
                 dr(16) = ""
             End If

@@ -28,7 +28,7 @@ Public Class ImportTests
     ''' <summary>
     ''' The import page runs from its timer; 完成 is pressed once its count is shown.
     ''' </summary>
-    Private Shared Sub Finish(ByVal f As Form, ByVal result As Action(Of String))
+    Friend Shared Sub Finish(ByVal f As Form, ByVal result As Action(Of String))
         Dim message As Label = CType(f.GetType().GetField("_lbMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Label)
         Dim wait As New Timer With {.Interval = 100}
         AddHandler wait.Tick,
