@@ -4,7 +4,7 @@ Public Class ImportTests
     ''' Runs the wizard's Helper.Start, handing each page to its step in turn; the last page is
     ''' closed with 完成 once its import has run.
     ''' </summary>
-    Private Shared Function RunWizard(ByVal driverAnswer As DialogResult, ByVal ParamArray steps() As Action(Of Form)) As Boolean
+    Private Shared Function RunWizard(ByVal ParamArray steps() As Action(Of Form)) As Boolean
         Dim index As Integer = 0
         Dim handler As Action(Of Form) =
             Sub(f)
@@ -13,7 +13,7 @@ Public Class ImportTests
                     steps(index - 1)(f)
                 End If
             End Sub
-        Using driver As New ModalDriver(handler, driverAnswer)
+        Using driver As New ModalDriver(handler)
             Return New Helper().Start()
         End Using
     End Function
@@ -47,7 +47,7 @@ Public Class ImportTests
         Dim file As String = Path.GetTempFileName()
         IO.File.WriteAllText(file, "P001,王小明,ming@example.com,0911" & vbCrLf & "P002,李大華,hua@example.com,0922" & vbCrLf & "P001,重複,dup@example.com,0933" & vbCrLf, System.Text.Encoding.Default)
         Dim shown As String = Nothing
-        Dim ok As Boolean = RunWizard(DialogResult.OK,
+        Dim ok As Boolean = RunWizard(
             Choose(DataSourceType.Text),
             Sub(f)
                 CType(f, frmText1).txtFileName.Text = file
@@ -93,7 +93,7 @@ Public Class ImportTests
         Dim tables As String() = Nothing
         Dim columns As String() = Nothing
         Dim shown As String = Nothing
-        Dim ok As Boolean = RunWizard(DialogResult.OK,
+        Dim ok As Boolean = RunWizard(
             Choose(DataSourceType.SQLServer),
             SqlLogin("Source", "crm"),
             Sub(f)

@@ -14,14 +14,19 @@ Friend Class ModalDriver
     Private ReadOnly _seen As New HashSet(Of Form)
     Public ReadOnly Messages As New List(Of String)
 
-    Public Sub New(ByVal handler As Action(Of Form), Optional ByVal answer As DialogResult = DialogResult.OK)
+    ''' <summary>
+    ''' Message boxes get the answers in turn, the last one from then on (OK when none is given).
+    ''' </summary>
+    Public Sub New(ByVal handler As Action(Of Form), ByVal ParamArray answers() As DialogResult)
+        Dim answered As Integer = 0
         AddHandler _timer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If Not f.Visible OrElse Not _seen.Add(f) Then Continue For
                     If f.GetType().Name = "MessageBoxForm" Then
                         Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                        f.DialogResult = answer
+                        f.DialogResult = If(answers.Length = 0, DialogResult.OK, answers(Math.Min(answered, answers.Length - 1)))
+                        answered += 1
                     ElseIf handler IsNot Nothing Then
                         ' Posted, so that a modal window the handler opens finds this tick over.
                         Dim page As Form = f

@@ -92,10 +92,11 @@ Public Class WizardTests
     End Sub
 
     <Fact>
-    Public Sub Start_BackKeepsTheTextSettingsAndCancelReturnsFalse()
+    Public Sub Start_BackKeepsTheTextSettingsAndCancelAsksThenReturnsFalse()
         Dim file As String = CsvFile()
         Dim pages As New List(Of String)
         Dim restored As String = Nothing
+        Dim keptOpen As Boolean
         Dim handler As Action(Of Form) =
             Sub(f)
                 pages.Add(f.GetType().Name)
@@ -112,13 +113,21 @@ Public Class WizardTests
                     Case 4
                         restored = CType(f, frmText1).txtFileName.Text & CStr(CType(f, frmText1).RadioButton3.Checked)
                         CType(f, frmBase).butStop.PerformClick()
+                        Dim later As New Timer With {.Interval = 200}
+                        AddHandler later.Tick, Sub()
+                                                   later.Stop()
+                                                   keptOpen = f.Visible
+                                                   CType(f, frmBase).butStop.PerformClick()
+                                               End Sub
+                        later.Start()
                 End Select
             End Sub
-        Using driver As New ModalDriver(handler, DialogResult.Yes)
+        Using driver As New ModalDriver(handler, DialogResult.No, DialogResult.Yes)
             Assert.False(New Helper().Start())
+            Assert.True(keptOpen)
             Assert.Equal({"frmChooseSource", "frmText1", "frmText2", "frmText1"}, pages)
             Assert.Equal(file & "True", restored)
-            Assert.Equal({"您確定要取消執行匯入精靈 ?"}, driver.Messages)
+            Assert.Equal({"您確定要取消執行匯入精靈 ?", "您確定要取消執行匯入精靈 ?"}, driver.Messages)
         End Using
     End Sub
 End Class
