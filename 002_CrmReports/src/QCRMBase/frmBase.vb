@@ -362,21 +362,13 @@ Namespace Global.QCRMBase
         End Sub
 
         ''' <summary>
-        ''' Opens the CRM form of the key (frm + key), as a child of this form's MDI parent.
+        ''' Opens the form of the key, the code table QCF100 to QCF150, as a child of this form's MDI
+        ''' parent.
         ''' </summary>
         Protected Sub ToOpenForm(ByVal FormKey As String)
-            Dim typForm As Type = Me.GetType.Assembly.GetType(GetType(frmBase).Assembly.GetName.Name & ".frm" & FormKey)
-            If typForm Is Nothing Then
-                ShowMessage("無此作業: " & FormKey, MessageBoxIcon.Information)
-                Exit Sub
-            End If
-            Dim frm As Form = CType(Activator.CreateInstance(typForm), Form)
-            If Me.MdiParent Is Nothing Then
-                frm.ShowDialog()
-            Else
-                frm.MdiParent = Me.MdiParent
-                frm.Show()
-            End If
+            Dim frm As New CrmReports.frmCodeTable(FormKey)
+            frm.MdiParent = Me.MdiParent
+            frm.Show()
         End Sub
 
 #End Region
