@@ -130,4 +130,24 @@ Public Class WizardTests
             Assert.Equal({"您確定要取消執行匯入精靈 ?", "您確定要取消執行匯入精靈 ?"}, driver.Messages)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Main_ImportRunsTheWizardAndCancelAsksThenCloses()
+        Dim pages As New List(Of String)
+        Dim handler As Action(Of Form) =
+            Sub(f)
+                pages.Add(f.GetType().Name)
+                If TypeOf f Is ImportContactData.frmMain Then
+                    CType(f, ImportContactData.frmMain).butImport.PerformClick()
+                    CType(f, ImportContactData.frmMain).butStop.PerformClick()
+                Else
+                    CType(f, frmBase).butStop.PerformClick()
+                End If
+            End Sub
+        Using driver As New ModalDriver(handler, DialogResult.Yes), main As New ImportContactData.frmMain
+            Assert.Equal(DialogResult.Cancel, main.ShowDialog())
+            Assert.Equal({"frmMain", "frmChooseSource"}, pages)
+            Assert.Equal({"您確定要取消執行匯入精靈 ?", "是否要結束人員資料匯入精靈？"}, driver.Messages)
+        End Using
+    End Sub
 End Class
