@@ -162,3 +162,13 @@ INSERT INTO QCF140 (IndustryNo, IndustryName) VALUES ('MF', N'製造')
 INSERT INTO QCF150 (EduNo, EduName) VALUES ('U', N'大學')
 INSERT INTO QCF150 (EduNo, EduName) VALUES ('M', N'碩士')
 GO
+
+-- The reports of a person's dealings (job C5): visits (QCF240), wedding and funeral courtesies
+-- (QCF260) and gift money received and given (QCF270); dates as yyyy/MM/dd text.
+CREATE TABLE QCF240 (PersonID varchar(10) NOT NULL, VisitDate varchar(10) NULL, Subject nvarchar(50) NULL, Content nvarchar(200) NULL, Notes nvarchar(200) NULL)
+GO
+CREATE TABLE QCF260 (PersonID varchar(10) NOT NULL, EventDate varchar(10) NULL, EventType nvarchar(10) NULL, Content nvarchar(200) NULL, Notes nvarchar(200) NULL)
+GO
+CREATE TABLE QCF270 (PersonID varchar(10) NOT NULL, GiftDate varchar(10) NULL, Occasion nvarchar(50) NULL, Received int NULL DEFAULT 0, Given int NULL DEFAULT 0,
+    Notes nvarchar(200) NULL)
+GO

@@ -178,23 +178,4 @@ Namespace Global.QCRMDBDAL
         End Function
     End Class
 
-    ''' <summary>
-    ''' The report sources QCF240 (visits), QCF260 (weddings and funerals) and QCF270 (gifts).
-    ''' </summary>
-    Public Class QCF240
-        Public PersonName As String
-
-        Public Function CreateDataSet_RPT(ByVal ReportName As String) As DataSet
-            Throw New NotImplementedException("The report data of " & ReportName & " comes with the reports (job C5).")
-        End Function
-    End Class
-
-    Public Class QCF260
-        Inherits QCF240
-    End Class
-
-    Public Class QCF270
-        Inherits QCF240
-    End Class
-
 End Namespace

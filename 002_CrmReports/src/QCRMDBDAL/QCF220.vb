@@ -4,7 +4,7 @@ Namespace Global.QCRMDBDAL
     ''' The people (QCF220) with the code tables their form shows, the query criteria, new numbers,
     ''' the people tree and each person's detail rows.
     ''' </summary>
-    Public Class QCF220
+    Partial Public Class QCF220
         Inherits QBOSSIDAL.IDAL
 
         Public BegID, EndID, PersonName, CategoryNo1, CategoryNo2, RelationID, LevelNo As String
@@ -149,10 +149,6 @@ Namespace Global.QCRMDBDAL
             Dim ds As New DataSet
             DBAccess.Fill(ds, "QCF305", "SELECT s.*, e.EduName FROM QCF305 s LEFT JOIN QCF150 e ON e.EduNo = s.EduNo WHERE s.PersonID = @p0 ORDER BY s.EduNo", PersonID)
             Return ds
-        End Function
-
-        Public Function CreateDataSet_RPT(ByVal ReportName As String) As DataSet
-            Throw New NotImplementedException("The report data of " & ReportName & " comes with the reports (job C5).")
         End Function
 
     End Class
