@@ -98,6 +98,15 @@ Namespace Global.QCRMBase
         Protected Function GetReportPath() As String
             Return System.IO.Path.Combine(Application.StartupPath, "Reports") & System.IO.Path.DirectorySeparatorChar
         End Function
+
+        ''' <summary>
+        ''' Owned by the main window, the report stays above it when the print dialog that opened
+        ''' the report closes and hands the focus back.
+        ''' </summary>
+        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+            If Me.Owner Is Nothing Then Me.Owner = Application.OpenForms.OfType(Of MDIFormBase)().FirstOrDefault()
+            MyBase.OnLoad(e)
+        End Sub
     End Class
 
 End Namespace
