@@ -4,6 +4,11 @@ Imports QCRMBase
 
 Partial Public Class frmQCF226Dlg
 
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
     Friend Property BegID() As String
         Get
             Return txBegID.Text
