@@ -1,5 +1,8 @@
 ' Stand-in for the Infragistics toolbars manager, which can't be had here: the tools, toolbars
-' and settings the designers assign, tools found by key or index, and the ToolClick event.
+' and settings the designers assign, tools found by key or index, and the ToolClick event. Each
+' toolbar shows as a plain tool strip in the top dock area of the manager's container; a tool of
+' a toolbar shares the settings of the manager's tool of its key (Caption, image index, Visible,
+' Enabled), and a click on an enabled tool raises ToolClick.
 Namespace Global.Infragistics.Win.UltraWinToolbars
 
     Public Enum ToolbarStyle
@@ -24,14 +27,36 @@ Namespace Global.Infragistics.Win.UltraWinToolbars
     End Class
 
     Public Class SharedProps
+        Private _Visible As Boolean = True
+        Private _Enabled As Boolean = True
+        Friend Event Changed(ByVal sender As Object, ByVal e As EventArgs)
+
         Public Property AppearancesSmall As New AppearancesSmall
         Public Property Caption As String = ""
         Public Property Category As String = ""
         Public Property DisplayStyle As ToolDisplayStyle
         Public Property Shortcut As Shortcut
         Public Property ToolTipText As String = ""
-        Public Property Visible As Boolean = True
-        Public Property Enabled As Boolean = True
+
+        Public Property Visible As Boolean
+            Get
+                Return _Visible
+            End Get
+            Set(ByVal value As Boolean)
+                _Visible = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
+
+        Public Property Enabled As Boolean
+            Get
+                Return _Enabled
+            End Get
+            Set(ByVal value As Boolean)
+                _Enabled = value
+                RaiseEvent Changed(Me, EventArgs.Empty)
+            End Set
+        End Property
     End Class
 
     Public Class InstanceProps
@@ -146,14 +171,67 @@ Namespace Global.Infragistics.Win.UltraWinToolbars
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
+        ''' <summary>
+        ''' Shows the toolbars once the designer has given every setting.
+        ''' </summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            If DockWithinContainer Is Nothing Then Return
+            Dim area As Control = DockWithinContainer
+            For Each ctl As Control In DockWithinContainer.Controls
+                Dim dock As UltraToolbarsDockArea = TryCast(ctl, UltraToolbarsDockArea)
+                If dock IsNot Nothing AndAlso dock.ToolbarsManager Is Me AndAlso dock.DockedPosition = DockedPosition.Top Then area = dock
+            Next
+            For Each toolbar As UltraToolbar In Toolbars
+                Dim strip As New ToolStrip With {.Name = toolbar.Key, .GripStyle = ToolStripGripStyle.Hidden, .Dock = DockStyle.Fill}
+                For Each tool As ToolBase In toolbar.Tools
+                    If tool.InstanceProps.IsFirstInGroup AndAlso strip.Items.Count > 0 Then strip.Items.Add(New ToolStripSeparator)
+                    strip.Items.Add(NewButton(tool))
+                Next
+                area.Controls.Add(strip)
+            Next
         End Sub
+
+        ''' <summary>
+        ''' A button for a toolbar's tool, following the settings of the manager's tool of its key.
+        ''' The caption is always shown, as the images may be blank placeholders: in place of the
+        ''' image of an image-only tool, beside it otherwise.
+        ''' </summary>
+        Private Function NewButton(ByVal tool As ToolBase) As ToolStripButton
+            tool.SharedProps = Tools(tool.Key).SharedProps
+            Dim props As SharedProps = tool.SharedProps
+            Dim button As New ToolStripButton(props.Caption) With {.Name = tool.Key, .ToolTipText = props.ToolTipText}
+            If ImageListSmall IsNot Nothing AndAlso props.AppearancesSmall.Appearance IsNot Nothing AndAlso TypeOf props.AppearancesSmall.Appearance.Image Is Integer Then
+                button.Image = ImageListSmall.Images(CInt(props.AppearancesSmall.Appearance.Image))
+            End If
+            If props.DisplayStyle = ToolDisplayStyle.ImageOnlyOnToolbars Then button.DisplayStyle = ToolStripItemDisplayStyle.Text
+            Dim follow As Action = Sub()
+                                       button.Visible = props.Visible
+                                       button.Enabled = props.Enabled
+                                   End Sub
+            AddHandler props.Changed, Sub(sender As Object, e As EventArgs) follow()
+            follow()
+            AddHandler button.Click, Sub(sender As Object, e As EventArgs) OnToolClick(New ToolClickEventArgs(tool))
+            Return button
+        End Function
     End Class
 
+    ''' <summary>
+    ''' The place of the toolbars on a side of the container, docked to that side.
+    ''' </summary>
     Public Class UltraToolbarsDockArea
         Inherits Control
-        Public Property DockedPosition As DockedPosition
+        Private _DockedPosition As DockedPosition
         Public Property ToolbarsManager As UltraToolbarsManager
+
+        Public Property DockedPosition As DockedPosition
+            Get
+                Return _DockedPosition
+            End Get
+            Set(ByVal value As DockedPosition)
+                _DockedPosition = value
+                Dock = {DockStyle.Top, DockStyle.Bottom, DockStyle.Left, DockStyle.Right}(value)
+            End Set
+        End Property
     End Class
 
 End Namespace
