@@ -135,16 +135,19 @@ GO
 CREATE TABLE QCF300 (PersonID varchar(10) NOT NULL PRIMARY KEY, FrontImage image NULL, BackImage image NULL, Notes nvarchar(200) NULL)
 GO
 
--- A person's family, experience, relationships (PID: the related person) and education.
+-- A person's family, experience, relationships (PID: the related person) and education. A family,
+-- experience or education row is found by its SeqNo, which the database numbers.
 CREATE TABLE QCF302 (PersonID varchar(10) NOT NULL, KinName nvarchar(20) NULL, Relation nvarchar(10) NULL, CompanyName nvarchar(50) NULL,
-    Interest nvarchar(100) NULL, Birthday varchar(10) NULL, Tel varchar(20) NULL, Notes nvarchar(200) NULL)
+    Interest nvarchar(100) NULL, Birthday varchar(10) NULL, Tel varchar(20) NULL, Notes nvarchar(200) NULL, SeqNo int IDENTITY(1,1) PRIMARY KEY)
 GO
-CREATE TABLE QCF303 (PersonID varchar(10) NOT NULL, BegDate varchar(10) NULL, EndDate varchar(10) NULL, Content nvarchar(200) NULL, Notes nvarchar(200) NULL)
+CREATE TABLE QCF303 (PersonID varchar(10) NOT NULL, BegDate varchar(10) NULL, EndDate varchar(10) NULL, Content nvarchar(200) NULL, Notes nvarchar(200) NULL,
+    SeqNo int IDENTITY(1,1) PRIMARY KEY)
 GO
 CREATE TABLE QCF304 (PersonID varchar(10) NOT NULL, PID varchar(10) NOT NULL, RelationID varchar(10) NULL, Notes nvarchar(200) NULL,
     PRIMARY KEY (PersonID, PID))
 GO
-CREATE TABLE QCF305 (PersonID varchar(10) NOT NULL, EduNo varchar(10) NULL, School nvarchar(50) NULL, ColDepartment nvarchar(50) NULL, Notes nvarchar(200) NULL)
+CREATE TABLE QCF305 (PersonID varchar(10) NOT NULL, EduNo varchar(10) NULL, School nvarchar(50) NULL, ColDepartment nvarchar(50) NULL, Notes nvarchar(200) NULL,
+    SeqNo int IDENTITY(1,1) PRIMARY KEY)
 GO
 
 -- A few codes to start with.

@@ -83,11 +83,13 @@ Namespace Global.QCRMDBDAL
                         Select Case dr.RowState
                             Case DataRowState.Added
                                 Dim lstNames As New List(Of String)
-                                For Each c As String In lstColumns
+                                ' A key the row holds no value for is numbered by the database.
+                                Dim lstInsert As List(Of String) = lstColumns.FindAll(Function(c) Not (dr.IsNull(c) And Array.IndexOf(Keys, c) >= 0))
+                                For Each c As String In lstInsert
                                     lstNames.Add("@p" & lstValues.Count)
                                     lstValues.Add(dr(c))
                                 Next
-                                strSQL = "INSERT INTO [" & TableName & "] ([" & String.Join("], [", lstColumns) & "]) VALUES (" & String.Join(", ", lstNames) & ")"
+                                strSQL = "INSERT INTO [" & TableName & "] ([" & String.Join("], [", lstInsert) & "]) VALUES (" & String.Join(", ", lstNames) & ")"
                             Case DataRowState.Modified
                                 Dim lstSets As New List(Of String)
                                 For Each c As String In lstColumns

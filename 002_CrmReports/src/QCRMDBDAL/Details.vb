@@ -88,16 +88,18 @@ Namespace Global.QCRMDBDAL
 
     ''' <summary>
     ''' The detail rows of the people from BegID to EndID, in the table of the class's name, with the
-    ''' lists their form picks from.
+    ''' lists their form picks from; rows are saved by their key.
     ''' </summary>
     Public MustInherit Class DetailDAL
         Inherits QBOSSIDAL.IDAL
 
         Public BegID, EndID As String
         Private ReadOnly strTable As String
+        Private ReadOnly strKeys() As String
 
-        Protected Sub New(ByVal TableName As String)
+        Protected Sub New(ByVal TableName As String, ByVal ParamArray Keys() As String)
             strTable = TableName
+            strKeys = Keys
         End Sub
 
         Protected Sub FillDetail(ByVal ds As DataSet, ByVal SQL As String)
@@ -112,7 +114,7 @@ Namespace Global.QCRMDBDAL
         End Sub
 
         Public Overrides Function Update(ByVal ds As DataSet) As Boolean
-            Return DBAccess.SaveTable(ds, strTable, New String() {})
+            Return DBAccess.SaveTable(ds, strTable, strKeys)
         End Function
     End Class
 
@@ -120,7 +122,7 @@ Namespace Global.QCRMDBDAL
         Inherits DetailDAL
 
         Public Sub New()
-            MyBase.New("QCF302")
+            MyBase.New("QCF302", "SeqNo")
         End Sub
 
         Public Function CreateDataSet() As DataSet
@@ -135,7 +137,7 @@ Namespace Global.QCRMDBDAL
         Inherits DetailDAL
 
         Public Sub New()
-            MyBase.New("QCF303")
+            MyBase.New("QCF303", "SeqNo")
         End Sub
 
         Public Function CreateDataSet() As DataSet
@@ -149,7 +151,7 @@ Namespace Global.QCRMDBDAL
         Inherits DetailDAL
 
         Public Sub New()
-            MyBase.New("QCF304")
+            MyBase.New("QCF304", "PersonID", "PID")
         End Sub
 
         Public Function CreateDataSet() As DataSet
@@ -165,7 +167,7 @@ Namespace Global.QCRMDBDAL
         Inherits DetailDAL
 
         Public Sub New()
-            MyBase.New("QCF305")
+            MyBase.New("QCF305", "SeqNo")
         End Sub
 
         Public Function CreateDataSet() As DataSet
