@@ -23,7 +23,7 @@ Partial Public Class frmQCF304
         '設定目前執行人員所代入之人員代碼
         _CurrPersonID = currPersonID
         '隱藏查詢刪除按鈕
-        InitButtonHide(ButtonType.QueryButton And ButtonType.DeleteButton)
+        InitButtonHide(ButtonType.QueryButton Or ButtonType.DeleteButton)
     End Sub
 
 #Region "ViewModel"
@@ -226,10 +226,10 @@ Partial Public Class frmQCF304
                 Select Case (tb.Name)
                     Case "txRelationID"
                         If txRelationID.Text <> "" Then
-                            ' In Edit mode IDbyDb stays empty, so any non-empty ID is looked up
-                            ' again. In other modes, an ID matching the current row's stored value
-                            ' skips the lookup.
-                            If Me.CurrActionMode <> FormActionMode.Edit Then
+                            ' In Add mode IDbyDb stays empty (the new row is not in the table yet),
+                            ' so any non-empty ID is looked up. In other modes, an ID matching the
+                            ' current row's stored value skips the lookup.
+                            If Me.CurrActionMode <> FormActionMode.Add Then
                                 If Not TypeOf Me.dsQCF304.Tables("QCF304").Rows(Position)("RelationID") Is DBNull Then
                                     IDbyDb = Me.dsQCF304.Tables("QCF304").Rows(Position)("RelationID")
                                     IDbyDb = IDbyDb.ToUpper
@@ -264,7 +264,7 @@ Partial Public Class frmQCF304
                                 e.Cancel = True
                                 Exit Select
                             End If
-                            If Me.CurrActionMode <> FormActionMode.Edit Then
+                            If Me.CurrActionMode <> FormActionMode.Add Then
                                 If Not TypeOf Me.dsQCF304.Tables("QCF304").Rows(Position)("PID") Is DBNull Then
                                     IDbyDb = Me.dsQCF304.Tables("QCF304").Rows(Position)("PID")
                                     IDbyDb = IDbyDb.ToUpper
