@@ -16,6 +16,9 @@ Partial Public Class frmQCF301
     ''' The AutoSize picture box takes the image's size, which raises Resize and refits the window.
     ''' </summary>
     Public Sub LoadPic(ByVal p As Image)
+        ' Mono's picture box draws no 24-bit image (a JPEG, say) at its own size, so a 32-bit copy
+        ' is shown.
+        If p.PixelFormat = Imaging.PixelFormat.Format24bppRgb Then p = New Bitmap(p)
         Me.PictureBox1.Image = p
     End Sub
 

@@ -65,7 +65,19 @@ Namespace Global.QCRMBase
 
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             MyBase.OnLoad(e)
+            FitLabels(Me)
             RunLoadData()
+        End Sub
+
+        ''' <summary>
+        ''' Mono draws no text in a label lower than one line of it, and Chinese glyphs come from a
+        ''' taller fallback font, so such labels grow to one line.
+        ''' </summary>
+        Private Sub FitLabels(ByVal Container As Control)
+            For Each ctl As Control In Container.Controls
+                If TypeOf ctl Is Label Then ctl.Height = Math.Max(ctl.Height, TextRenderer.MeasureText("國", ctl.Font).Height)
+                FitLabels(ctl)
+            Next
         End Sub
 
 #Region "Hooks of the forms"
@@ -340,12 +352,18 @@ Namespace Global.QCRMBase
         End Sub
 
         ''' <summary>
-        ''' A grid here only shows and picks rows.
+        ''' A grid here only shows and picks rows. Mono's grid drops the columns of its table styles
+        ''' when a new data source is bound while it has a member, so they are put back.
         ''' </summary>
         Protected Sub SetGridUIFormat(ByVal Grid As DataGrid)
             Grid.ReadOnly = True
             Grid.CaptionVisible = False
             Grid.BackgroundColor = Color.White
+            For Each objStyle As DataGridTableStyle In Grid.TableStyles
+                Dim objColumns(objStyle.GridColumnStyles.Count - 1) As DataGridColumnStyle
+                CType(objStyle.GridColumnStyles, ICollection).CopyTo(objColumns, 0)
+                AddHandler Grid.DataSourceChanged, Sub(sender As Object, e As EventArgs) If objStyle.GridColumnStyles.Count = 0 Then objStyle.GridColumnStyles.AddRange(objColumns)
+            Next
         End Sub
 
         ''' <summary>
