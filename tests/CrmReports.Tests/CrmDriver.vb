@@ -87,6 +87,8 @@ Friend Class ModalDriver
             Sub()
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If Not f.Visible OrElse Not _seen.Add(f) Then Continue For
+                    ' A dialog shown again (an open-file dialog, say) is handed over again.
+                    AddHandler f.VisibleChanged, Sub(s As Object, e As EventArgs) If Not CType(s, Form).Visible Then _seen.Remove(CType(s, Form))
                     If f.GetType().Name = "MessageBoxForm" Then
                         Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                         f.DialogResult = answer
