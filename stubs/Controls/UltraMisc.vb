@@ -20,11 +20,34 @@ End Namespace
 
 Namespace Global.Infragistics.Win.Misc
 
+    ''' <summary>
+    ''' A button that draws its caption clipped to its face, as the Infragistics button does: Mono
+    ''' leaves out a caption whose line is taller than the inside of the button, as the lines of
+    ''' the designers' fonts are in 23 px high buttons.
+    ''' </summary>
     Public Class UltraButton
         Inherits Button
+        Private _painting As Boolean
         Public Property ButtonStyle As Infragistics.Win.UIElementButtonStyle
         Public Property ShowFocusRect As Boolean = True
         Public Property ShowOutline As Boolean = True
+
+        Public Overrides Property Text As String
+            Get
+                Return If(_painting, "", MyBase.Text)
+            End Get
+            Set(ByVal value As String)
+                MyBase.Text = value
+            End Set
+        End Property
+
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            _painting = True
+            MyBase.OnPaint(e)
+            _painting = False
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText),
+                                  TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
+        End Sub
     End Class
 
     Public Class UltraLabel

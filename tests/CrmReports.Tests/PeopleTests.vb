@@ -6,11 +6,12 @@ Imports System.ComponentModel
 ''' </summary>
 Public Class PeopleTests
 
-    Private Shared Sub AddPerson(ByVal f As frmQCF220, ByVal name As String, Optional ByVal relation As String = "01", Optional ByVal category As String = "A")
+    Private Shared Sub AddPerson(ByVal f As frmQCF220, ByVal name As String, Optional ByVal relation As String = "01", Optional ByVal category As String = "A", Optional ByVal category2 As String = "")
         f.RunAction("Add")
         f.txChnName.Text = name
         f.txRelationID.Text = relation
         f.txCategoryNo1.Text = category
+        f.txCategoryNo2.Text = category2
         f.RunAction("Save")
     End Sub
 
@@ -20,14 +21,6 @@ Public Class PeopleTests
         CrmDriver.Raise(f, If(box Is f.txPersonID, "txPersonID_Validating", "txRelationID_Validating"), box, e)
         Return e.Cancel
     End Function
-
-    ''' <summary>
-    ''' Brings a tab page to the front, as a click on its tab does.
-    ''' </summary>
-    Private Shared Sub ShowPage(ByVal f As frmQCF220, ByVal page As Control)
-        f.ucTab.SelectedTab = f.ucTab.Tabs.Single(Function(t) t.TabPage Is page)
-        Application.DoEvents()
-    End Sub
 
     <Fact>
     Public Sub Start_MenuOpensPeopleAsChildAndTheReportDialogs()
@@ -66,6 +59,8 @@ Public Class PeopleTests
             Assert.Equal({"確定要刪除此筆資料?"}, box.Messages)
             Assert.Equal("0002", crm.Query("SELECT PersonID FROM QCF220").Rows.Cast(Of DataRow)().Single()(0))
             Assert.Equal("李大華", f.txChnName.Text)
+            f.RunAction("Delete")
+            Assert.Equal({"", "", ""}, {f.txPersonID.Text, f.txChnName.Text, f.lblRelationName.Text})
         End Using
     End Sub
 
@@ -84,6 +79,7 @@ Public Class PeopleTests
             f.RunAction("Cancel")
             Assert.True(f.txChnName.ReadOnly)
             Assert.True(f.cboID.Enabled)
+            Assert.Equal({"", ""}, {f.txPersonID.Text, f.txChnName.Text})
             Assert.Equal(0, crm.Query("SELECT * FROM QCF220").Rows.Count)
         End Using
     End Sub
@@ -156,11 +152,12 @@ Public Class PeopleTests
             Dim f As frmQCF220 = crm.Form
             AddPerson(f, "王小明")
             AddPerson(f, "李大華", "01", "B")
-            AddPerson(f, "陳三", "01", "B")
+            AddPerson(f, "陳三", "01", "B", "A1")
+            Assert.Equal("B.A1.0003", f.ucTree.ActiveNode.Key)
             f.RunAction("First")
-            Assert.Equal("王小明", f.txChnName.Text)
+            Assert.Equal({"王小明", "A..0001"}, {f.txChnName.Text, f.ucTree.ActiveNode.Key})
             f.RunAction("Next")
-            Assert.Equal("0002", f.txPersonID.Text)
+            Assert.Equal({"0002", "B..0002"}, {f.txPersonID.Text, f.ucTree.ActiveNode.Key})
 
             f.cboID.SelectedValue = "0003"
             Assert.Equal("陳三", f.txChnName.Text)
@@ -169,25 +166,39 @@ Public Class PeopleTests
             CrmDriver.Raise(f, "ucTree_AfterSelect", f.ucTree, New Infragistics.Win.UltraWinTree.SelectEventArgs)
             Assert.Equal("王小明", f.txChnName.Text)
 
+            crm.Main.PersonID = "0003"
+            crm.OpenPeople()
+            Assert.Equal("陳三", crm.Form.txChnName.Text)
             crm.Main.PersonID = "0002"
-            CrmDriver.Raise(f, "frmQCF220_Activated", f, EventArgs.Empty)
-            Assert.Equal("李大華", f.txChnName.Text)
-            Assert.Equal("", crm.Main.PersonID)
+            f.Activate()
+            Assert.Equal({"李大華", "B..0002", ""}, {f.txChnName.Text, f.ucTree.ActiveNode.Key, crm.Main.PersonID})
         End Using
     End Sub
 
     <Fact>
-    Public Sub Query_TheDialogsCriteriaPickThePeople()
+    Public Sub Query_TheDialogAndItsLookupPickThePeople()
+        Dim okAt As Drawing.Point
         Using crm As New CrmDriver, box As New ModalDriver(
                 Sub(dlg)
+                    Dim lookup As ListView = dlg.Controls.OfType(Of ListView)().SingleOrDefault()
+                    If lookup IsNot Nothing Then
+                        lookup.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "B").Selected = True
+                        CType(dlg.AcceptButton, Button).PerformClick()
+                        Return
+                    End If
                     Dim query As frmQCF220Query = CType(dlg, frmQCF220Query)
-                    query.txCategoryNo1.Text = "B"
-                    query.butOK.PerformClick()
+                    okAt = query.butOK.Location
+                    query.BeginInvoke(New MethodInvoker(
+                        Sub()
+                            CrmDriver.Raise(query, "cboRankName_MouseDown", query.cboCategoryNo1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                            query.butOK.PerformClick()
+                        End Sub))
                 End Sub)
             Dim f As frmQCF220 = crm.Form
             AddPerson(f, "王小明")
             AddPerson(f, "李大華", "01", "B")
             f.RunAction("Query")
+            Assert.Equal(New Drawing.Point(264, 304), okAt)
             Assert.Equal({"李大華"}, f.cboID.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("ChnName"))))
         End Using
     End Sub
@@ -203,21 +214,23 @@ Public Class PeopleTests
             f.RunAction("Edit")
             Validating(f, f.txBirthday, "1985/3/25")
             Assert.Equal(2, f.cboConstellation.SelectedIndex)
-            ShowPage(f, f.dtMariageDate.Parent)
             f.dtMariageDate.Value = New Date(2010, 5, 6)
             Assert.Equal("2010/05/06", f.txMariageDate.Text)
-            ShowPage(f, f.txConnAddress.Parent)
             f.txConnAddress.Text = "台北市"
             f.txPost1.Text = "100"
             CrmDriver.Raise(f, "butCopy1_Click", f.butCopy1, EventArgs.Empty)
             Assert.Equal({"台北市", "100"}, {f.txHomeAddress.Text, f.txPost2.Text})
             f.chkIsDead.Checked = True
             Assert.True(f.txDeadDate.Enabled)
+            f.txBirthplace.Text = ""
             CrmDriver.Raise(f, "cboBirthplace_GotFocus", f.cboBirthplace, EventArgs.Empty)
-            Assert.Equal({"台北"}, CType(f.cboBirthplace.DataSource, DataSet).Tables("QCF220").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+            Assert.Equal({"台北"}, f.cboBirthplace.Items.Cast(Of Object)().Select(Function(i) f.cboBirthplace.GetItemText(i)))
+            f.cboBirthplace.SelectedIndex = 0
+            CrmDriver.Raise(f, "cboBirthplace_SelectionChangeCommitted", f.cboBirthplace, EventArgs.Empty)
             f.RunAction("Save")
             Dim saved As DataRow = crm.Query("SELECT * FROM QCF220").Rows(0)
-            Assert.Equal({"1985/3/25", "2", "2010/05/06", "台北市", "True"}, {saved("Birthday"), saved("Constellation"), saved("MariageDate"), saved("HomeAddress"), saved("IsDead")}.Select(Function(v) CStr(v)))
+            Assert.Equal({"1985/3/25", "2", "2010/05/06", "台北市", "True", "台北", CStr(Today)},
+                         {saved("Birthday"), saved("Constellation"), saved("MariageDate"), saved("HomeAddress"), saved("IsDead"), saved("Birthplace"), saved("EditDate")}.Select(Function(v) CStr(v)))
         End Using
     End Sub
 

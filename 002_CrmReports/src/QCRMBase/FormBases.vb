@@ -12,6 +12,14 @@ Namespace Global.QCRMBase
             Me.IsMdiContainer = True
         End Sub
 
+        ''' <summary>
+        ''' The maintenance form made the active child is activated, as Mono does not do it itself.
+        ''' </summary>
+        Protected Overrides Sub OnMdiChildActivate(ByVal e As EventArgs)
+            MyBase.OnMdiChildActivate(e)
+            If TypeOf Me.ActiveMdiChild Is frmBase Then CType(Me.ActiveMdiChild, frmBase).ActivateAsMdiChild()
+        End Sub
+
         Public Property PersonID() As String
             Get
                 Return _PersonID
@@ -30,6 +38,8 @@ Namespace Global.QCRMBase
 
         Public Sub New()
             Me.StartPosition = FormStartPosition.CenterParent
+            ' Laid out in pixels for the design font, not rescaled by Mono's default font.
+            Me.AutoScale = False
         End Sub
     End Class
 
@@ -45,6 +55,8 @@ Namespace Global.QCRMBase
 
         Public Sub New()
             Me.StartPosition = FormStartPosition.CenterParent
+            ' Laid out in pixels for the design font, not rescaled by Mono's default font.
+            Me.AutoScale = False
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
             Me.MaximizeBox = False
             Me.MinimizeBox = False
@@ -89,6 +101,8 @@ Namespace Global.QCRMBase
 
         Public Sub New()
             CRV.Dock = DockStyle.Fill
+            ' Laid out in pixels for the design font, not rescaled by Mono's default font.
+            Me.AutoScale = False
             Me.Controls.Add(CRV)
         End Sub
 

@@ -15,6 +15,7 @@ Namespace Global.QCRMBase
         Private dsBase As DataSet
         Private strTableName As String
         Private objDAL As QBOSSIDAL.IDAL
+        Private blnActivatedByParent As Boolean
         Public Sub New()
             tbrAction.GripStyle = ToolStripGripStyle.Hidden
             tbrAction.AutoSize = False
@@ -28,44 +29,76 @@ Namespace Global.QCRMBase
             Next
             Me.Controls.Add(tbrAction)
             Me.BindingContext = New FormBindingContext
+            ' The forms are laid out in pixels for their design font; Mono's default font would
+            ' rescale them through AutoScaleBaseSize.
+            Me.AutoScale = False
         End Sub
 
         ''' <summary>
-        ''' The form's binding context, where a list control bound to the form's table shares the
-        ''' table's binding manager.
+        ''' The form's binding context, where a list control bound to a table of a data set shares
+        ''' the binding manager of that data set and table.
         ''' </summary>
         Private Class FormBindingContext
             Inherits BindingContext
 
-            Friend Sub Share(ByVal Table As DataTable, ByVal Manager As BindingManagerBase)
-                AddCore(Table, Manager)
-            End Sub
+            Friend Function Share(ByVal ds As DataSet, ByVal TableName As String) As DataTable
+                If Not Contains(ds.Tables(TableName)) Then AddCore(ds.Tables(TableName), Me(ds, TableName))
+                Return ds.Tables(TableName)
+            End Function
         End Class
 
         ''' <summary>
-        ''' Binds the combo boxes given the data set and "table.column" members to the table itself,
-        ''' as Mono's list controls take no table from the members; the form's own table keeps its
-        ''' binding manager, so picking there still moves the form.
+        ''' Every combo box of the form, now and whenever it is given its members, is bound as
+        ''' BindListControl does.
         ''' </summary>
-        Private Sub BindListControls(ByVal Container As Control, ByVal ds As DataSet)
+        Private Sub HookListControls(ByVal Container As Control)
             For Each ctl As Control In Container.Controls
-                Dim cbo As ComboBox = TryCast(ctl, ComboBox)
-                If cbo IsNot Nothing AndAlso cbo.DataSource Is ds AndAlso cbo.ValueMember.Contains(".") Then
-                    Dim strTable As String = cbo.ValueMember.Split("."c)(0)
-                    Dim strDisplay As String = If(cbo.DisplayMember = "", cbo.ValueMember, cbo.DisplayMember)
-                    Dim strValue As String = cbo.ValueMember.Split("."c)(1)
-                    cbo.DataSource = Nothing
-                    cbo.DisplayMember = strDisplay.Substring(strDisplay.IndexOf(".") + 1)
-                    cbo.ValueMember = strValue
-                    cbo.DataSource = ds.Tables(strTable)
+                If TypeOf ctl Is ComboBox Then
+                    AddHandler CType(ctl, ComboBox).ValueMemberChanged, AddressOf BindListControl
+                    BindListControl(ctl, EventArgs.Empty)
                 End If
-                BindListControls(ctl, ds)
+                HookListControls(ctl)
             Next
+        End Sub
+
+        ''' <summary>
+        ''' Binds a combo box given a data set and "table.column" members to the table itself, as
+        ''' Mono's list controls take no table from the members (they list the table names); the
+        ''' table keeps the binding manager of the data set and table, so picking in the form's
+        ''' own table still moves the form.
+        ''' </summary>
+        Private Sub BindListControl(ByVal sender As Object, ByVal e As EventArgs)
+            Dim cbo As ComboBox = CType(sender, ComboBox)
+            Dim ds As DataSet = TryCast(cbo.DataSource, DataSet)
+            If ds Is Nothing OrElse Not cbo.ValueMember.Contains(".") Then Exit Sub
+            Dim strTable As String = cbo.ValueMember.Split("."c)(0)
+            Dim strDisplay As String = If(cbo.DisplayMember = "", cbo.ValueMember, cbo.DisplayMember)
+            Dim strValue As String = cbo.ValueMember.Split("."c)(1)
+            cbo.DataSource = Nothing
+            cbo.DisplayMember = strDisplay.Substring(strDisplay.IndexOf(".") + 1)
+            cbo.ValueMember = strValue
+            cbo.DataSource = CType(Me.BindingContext, FormBindingContext).Share(ds, strTable)
         End Sub
 
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             MyBase.OnLoad(e)
+            HookListControls(Me)
             RunLoadData()
+        End Sub
+
+        ''' <summary>
+        ''' A child of the MDI main form is activated when the main form makes it the active child:
+        ''' Mono raises Activated for an MDI child only when it is first shown, not when the user
+        ''' comes back to it.
+        ''' </summary>
+        Protected Overrides Sub OnActivated(ByVal e As EventArgs)
+            If Me.MdiParent Is Nothing OrElse blnActivatedByParent Then MyBase.OnActivated(e)
+        End Sub
+
+        Friend Sub ActivateAsMdiChild()
+            blnActivatedByParent = True
+            OnActivated(EventArgs.Empty)
+            blnActivatedByParent = False
         End Sub
 
 #Region "Hooks of the forms"
@@ -126,9 +159,13 @@ Namespace Global.QCRMBase
             strTableName = TableName
             objDAL = DAL
             bmBase = Me.BindingContext(ds, TableName)
-            CType(Me.BindingContext, FormBindingContext).Share(ds.Tables(TableName), bmBase)
-            BindListControls(Me, ds)
+            ' Mono binds a control only once its window exists, so a bound control on a page not
+            ' yet shown gets its window now; else it neither shows the row nor writes into it.
+            For Each objBinding As Binding In bmBase.Bindings
+                Dim hWnd As IntPtr = objBinding.Control.Handle
+            Next
             ChangeActionMode(ModeOfData(FormActionMode.NoData))
+            AfterMoveTree()
         End Sub
 
         ''' <summary>
@@ -138,6 +175,7 @@ Namespace Global.QCRMBase
         Protected Sub ChangeActionMode(Optional ByVal NewMode As FormActionMode = FormActionMode.Edit)
             _CurrActionMode = NewMode
             SetBindingUpdate(NewMode = FormActionMode.Add Or NewMode = FormActionMode.Edit)
+            If bmBase IsNot Nothing AndAlso bmBase.Count = 0 Then ClearControlValues()
             SetButtonState()
             RunControlEnabled()
         End Sub
@@ -159,6 +197,18 @@ Namespace Global.QCRMBase
         Private Sub WriteControlValues()
             For Each objBinding As Binding In bmBase.Bindings
                 objBinding.WriteValue()
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' With no row left the bound controls show nothing (Mono leaves the last row's values):
+        ''' texts empty, no item picked, boxes unchecked.
+        ''' </summary>
+        Private Sub ClearControlValues()
+            For Each objBinding As Binding In bmBase.Bindings
+                Dim objValue As Object = CallByName(objBinding.Control, objBinding.PropertyName, CallType.Get)
+                CallByName(objBinding.Control, objBinding.PropertyName, CallType.Let, _
+                    If(TypeOf objValue Is String, "", If(TypeOf objValue Is Integer, -1, Activator.CreateInstance(objValue.GetType))))
             Next
         End Sub
 
@@ -236,6 +286,7 @@ Namespace Global.QCRMBase
                     dsBase.Tables(strTableName).RejectChanges()
                     ChangeActionMode(ModeOfData(FormActionMode.NoData))
                     RunAfterCancel()
+                    AfterMoveTree()
                 Case "First"
                     MoveTo(0)
                 Case "Previous"
@@ -260,6 +311,7 @@ Namespace Global.QCRMBase
                     dsBase.AcceptChanges()
                     ChangeActionMode(ModeOfData(FormActionMode.NoData))
                     RunAfterUpdate()
+                    AfterMoveTree()
                 End If
             Catch ex As NoNullAllowedException
                 ShowMessageNoNullAllowed(ex.Message.Split("'"c)(1))
