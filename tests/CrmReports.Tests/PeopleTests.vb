@@ -15,7 +15,11 @@ Public Class PeopleTests
         f.RunAction("Save")
     End Sub
 
+    ''' <summary>
+    ''' Types into the box, as a user does, and runs its check; True when the check refuses it.
+    ''' </summary>
     Private Shared Function Validating(ByVal f As frmQCF220, ByVal box As TextBox, ByVal text As String) As Boolean
+        box.Focus()
         box.Text = text
         Dim e As New CancelEventArgs
         CrmDriver.Raise(f, If(box Is f.txPersonID, "txPersonID_Validating", "txRelationID_Validating"), box, e)
@@ -124,6 +128,8 @@ Public Class PeopleTests
             Assert.Equal("", f.txPersonID.Text)
             Assert.False(Validating(f, f.txPersonID, "0002"))
             Assert.Equal(1, crm.Query("SELECT * FROM QCF220 WHERE PersonID = '0002'").Rows.Count)
+            Assert.True(Validating(f, f.txPersonID, "0001"))
+            Assert.Equal({"人員編號輸入重覆", "0002"}, {box.Messages.Last(), f.txPersonID.Text})
         End Using
     End Sub
 
@@ -143,6 +149,13 @@ Public Class PeopleTests
             f.cboCategoryNo1.SelectedIndex = 1
             CrmDriver.Raise(f, "cboRelationID_SelectionChangeCommitted", f.cboCategoryNo1, EventArgs.Empty)
             Assert.Equal({"B", "廠商"}, {f.txCategoryNo1.Text, f.lblCategoryName1.Text})
+
+            f.txChnName.Text = "王小明"
+            f.RunAction("Save")
+            f.RunAction("Edit")
+            Assert.True(Validating(f, f.txRelationID, "9"))
+            Assert.False(Validating(f, f.txRelationID, "01"))
+            Assert.Equal("朋友", f.lblRelationName.Text)
         End Using
     End Sub
 

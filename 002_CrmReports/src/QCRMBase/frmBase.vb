@@ -16,6 +16,10 @@ Namespace Global.QCRMBase
         Private strTableName As String
         Private objDAL As QBOSSIDAL.IDAL
         Private blnActivatedByParent As Boolean
+        Private WithEvents dtBase As DataTable
+        Private blnWriting As Boolean
+        Private ctlTyping As Control
+        Private blnRowWritten As Boolean
         Public Sub New()
             tbrAction.GripStyle = ToolStripGripStyle.Hidden
             tbrAction.AutoSize = False
@@ -159,10 +163,16 @@ Namespace Global.QCRMBase
             strTableName = TableName
             objDAL = DAL
             bmBase = Me.BindingContext(ds, TableName)
+            dtBase = ds.Tables(TableName)
+            AddHandler CType(bmBase, CurrencyManager).ItemChanged, AddressOf bmBase_ItemChanged
             ' Mono binds a control only once its window exists, so a bound control on a page not
             ' yet shown gets its window now; else it neither shows the row nor writes into it.
             For Each objBinding As Binding In bmBase.Bindings
                 Dim hWnd As IntPtr = objBinding.Control.Handle
+                RemoveHandler objBinding.Control.Enter, AddressOf BoundControl_Enter
+                AddHandler objBinding.Control.Enter, AddressOf BoundControl_Enter
+                RemoveHandler objBinding.Control.Validated, AddressOf BoundControl_Validated
+                AddHandler objBinding.Control.Validated, AddressOf BoundControl_Validated
             Next
             ChangeActionMode(ModeOfData(FormActionMode.NoData))
             AfterMoveTree()
@@ -174,6 +184,11 @@ Namespace Global.QCRMBase
         ''' </summary>
         Protected Sub ChangeActionMode(Optional ByVal NewMode As FormActionMode = FormActionMode.Edit)
             _CurrActionMode = NewMode
+            If ctlTyping Is Nothing AndAlso bmBase IsNot Nothing Then
+                For Each objBinding As Binding In bmBase.Bindings
+                    If objBinding.Control.Focused Then ctlTyping = objBinding.Control
+                Next
+            End If
             SetBindingUpdate(NewMode = FormActionMode.Add Or NewMode = FormActionMode.Edit)
             If bmBase IsNot Nothing AndAlso bmBase.Count = 0 Then ClearControlValues()
             SetButtonState()
@@ -182,22 +197,79 @@ Namespace Global.QCRMBase
 
         ''' <summary>
         ''' While adding or editing, the bound controls write into the row as they change, so the row
-        ''' holds what they show whenever the form ends its edit; otherwise they only show the row.
+        ''' holds what they show whenever the form ends its edit; only the box being typed in writes
+        ''' once it is validated (Mono's own validation write would clear a refusal), so that its
+        ''' Validating handler still finds the row's former value, and until then the row, shown
+        ''' again as other controls write, leaves it alone. Otherwise the controls only show the row.
         ''' </summary>
         Private Sub SetBindingUpdate(ByVal Editing As Boolean)
             If bmBase Is Nothing Then Exit Sub
             For Each objBinding As Binding In bmBase.Bindings
-                objBinding.DataSourceUpdateMode = If(Editing, DataSourceUpdateMode.OnPropertyChanged, DataSourceUpdateMode.Never)
+                Dim blnTyping As Boolean = Editing AndAlso objBinding.Control Is ctlTyping
+                objBinding.DataSourceUpdateMode = If(Editing And Not blnTyping, DataSourceUpdateMode.OnPropertyChanged, DataSourceUpdateMode.Never)
+                objBinding.ControlUpdateMode = If(blnTyping, ControlUpdateMode.Never, ControlUpdateMode.OnPropertyChanged)
             Next
+        End Sub
+
+        Private ReadOnly Property Editing() As Boolean
+            Get
+                Return _CurrActionMode = FormActionMode.Add Or _CurrActionMode = FormActionMode.Edit
+            End Get
+        End Property
+
+        Private Sub BoundControl_Enter(ByVal sender As Object, ByVal e As EventArgs)
+            ctlTyping = CType(sender, Control)
+            SetBindingUpdate(Editing)
+        End Sub
+
+        Private Sub BoundControl_Validated(ByVal sender As Object, ByVal e As EventArgs)
+            If Editing Then
+                For Each objBinding As Binding In CType(sender, Control).DataBindings
+                    objBinding.WriteValue()
+                Next
+            End If
+            ctlTyping = Nothing
+            SetBindingUpdate(Editing)
         End Sub
 
         ''' <summary>
         ''' The row takes what every bound control holds, as ending an edit does.
         ''' </summary>
         Private Sub WriteControlValues()
-            For Each objBinding As Binding In bmBase.Bindings
-                objBinding.WriteValue()
-            Next
+            If blnWriting Then Exit Sub
+            blnWriting = True
+            Try
+                For Each objBinding As Binding In bmBase.Bindings
+                    objBinding.WriteValue()
+                Next
+            Finally
+                blnWriting = False
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Mono's EndCurrentEdit, as a form calls it, takes no values from the controls: an added
+        ''' row takes them as the edit ends and puts it into the table.
+        ''' </summary>
+        Private Sub dtBase_RowChanged(ByVal sender As Object, ByVal e As DataRowChangeEventArgs) Handles dtBase.RowChanged
+            If e.Action = DataRowAction.Add And _CurrActionMode = FormActionMode.Add Then WriteControlValues()
+        End Sub
+
+        Private Sub dtBase_Changing(ByVal sender As Object, ByVal e As EventArgs) Handles dtBase.ColumnChanging, dtBase.RowChanging
+            blnRowWritten = True
+        End Sub
+
+        ''' <summary>
+        ''' The row shown again without having been written, as when the form cancels its edit, is
+        ''' shown in the box being typed in as well.
+        ''' </summary>
+        Private Sub bmBase_ItemChanged(ByVal sender As Object, ByVal e As ItemChangedEventArgs)
+            If Not blnRowWritten AndAlso ctlTyping IsNot Nothing Then
+                For Each objBinding As Binding In ctlTyping.DataBindings
+                    objBinding.ReadValue()
+                Next
+            End If
+            blnRowWritten = False
         End Sub
 
         ''' <summary>
@@ -347,19 +419,22 @@ Namespace Global.QCRMBase
         End Sub
 
         ''' <summary>
-        ''' Before a move: the current row takes what its controls hold.
+        ''' Before a move: the current row takes what its controls hold, and they then only show
+        ''' the row moved to.
         ''' </summary>
         Protected Sub MoveTree()
             If _CurrActionMode = FormActionMode.Add Or _CurrActionMode = FormActionMode.Edit Then
                 WriteControlValues()
                 bmBase.EndCurrentEdit()
             End If
+            SetBindingUpdate(False)
         End Sub
 
         ''' <summary>
         ''' After a move: the form follows the new row and the toolbar its position.
         ''' </summary>
         Protected Sub AfterMoveTree()
+            SetBindingUpdate(Editing)
             RunAfterMove()
             SetButtonState()
         End Sub
