@@ -58,6 +58,10 @@ Public Class PeopleTests
             f.txNickName.Text = "阿明"
             f.RunAction("Save")
             Assert.Equal("阿明", crm.Query("SELECT NickName FROM QCF220 WHERE PersonID = '0001'").Rows(0)(0))
+            f.RunAction("Edit")
+            f.txNickName.Text = "小明"
+            f.RunAction("Cancel")
+            Assert.Equal("阿明", f.txNickName.Text)
 
             f.RunAction("Delete")
             Assert.Equal({"確定要刪除此筆資料?"}, box.Messages)

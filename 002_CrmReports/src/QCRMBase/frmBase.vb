@@ -273,6 +273,16 @@ Namespace Global.QCRMBase
         End Sub
 
         ''' <summary>
+        ''' The bound controls show the row again, as the changes given up are not shown again by
+        ''' Mono.
+        ''' </summary>
+        Private Sub ReadControlValues()
+            For Each objBinding As Binding In bmBase.Bindings
+                objBinding.ReadValue()
+            Next
+        End Sub
+
+        ''' <summary>
         ''' With no row left the bound controls show nothing (Mono leaves the last row's values):
         ''' texts empty, no item picked, boxes unchecked.
         ''' </summary>
@@ -356,6 +366,7 @@ Namespace Global.QCRMBase
                     SetBindingUpdate(False)
                     bmBase.CancelCurrentEdit()
                     dsBase.Tables(strTableName).RejectChanges()
+                    ReadControlValues()
                     ChangeActionMode(ModeOfData(FormActionMode.NoData))
                     RunAfterCancel()
                     AfterMoveTree()
@@ -408,6 +419,7 @@ Namespace Global.QCRMBase
                     ShowErrorMessage(ex.Message)
                 End Try
                 dsBase.Tables(strTableName).RejectChanges()
+                ReadControlValues()
             End If
             ChangeActionMode(ModeOfData(FormActionMode.NoData))
         End Sub
