@@ -184,6 +184,8 @@ Namespace Global.QCRMBase
         ''' </summary>
         Protected Sub ChangeActionMode(Optional ByVal NewMode As FormActionMode = FormActionMode.Edit)
             _CurrActionMode = NewMode
+            ' The box holding the focus is the one typed in; Mono raises no Enter for the focus a
+            ' form is shown with.
             If ctlTyping Is Nothing AndAlso bmBase IsNot Nothing Then
                 For Each objBinding As Binding In bmBase.Bindings
                     If objBinding.Control.Focused Then ctlTyping = objBinding.Control
