@@ -15,6 +15,11 @@ Namespace Global.QCRMBase
         Private dsBase As DataSet
         Private strTableName As String
         Private objDAL As QBOSSIDAL.IDAL
+        Private blnActivatedByParent As Boolean
+        Private WithEvents dtBase As DataTable
+        Private blnWriting As Boolean
+        Private ctlTyping As Control
+        Private blnRowWritten As Boolean
         Public Sub New()
             tbrAction.GripStyle = ToolStripGripStyle.Hidden
             tbrAction.AutoSize = False
@@ -28,44 +33,61 @@ Namespace Global.QCRMBase
             Next
             Me.Controls.Add(tbrAction)
             Me.BindingContext = New FormBindingContext
+            ' The forms are laid out in pixels for their design font; Mono's default font would
+            ' rescale them through AutoScaleBaseSize.
+            Me.AutoScale = False
         End Sub
 
         ''' <summary>
-        ''' The form's binding context, where a list control bound to the form's table shares the
-        ''' table's binding manager.
+        ''' The form's binding context, where a list control bound to a table of a data set shares
+        ''' the binding manager of that data set and table.
         ''' </summary>
         Private Class FormBindingContext
             Inherits BindingContext
 
-            Friend Sub Share(ByVal Table As DataTable, ByVal Manager As BindingManagerBase)
-                AddCore(Table, Manager)
-            End Sub
+            Friend Function Share(ByVal ds As DataSet, ByVal TableName As String) As DataTable
+                If Not Contains(ds.Tables(TableName)) Then AddCore(ds.Tables(TableName), Me(ds, TableName))
+                Return ds.Tables(TableName)
+            End Function
         End Class
 
         ''' <summary>
-        ''' Binds the combo boxes given the data set and "table.column" members to the table itself,
-        ''' as Mono's list controls take no table from the members; the form's own table keeps its
-        ''' binding manager, so picking there still moves the form.
+        ''' Every combo box of the form, now and whenever it is given its members, is bound as
+        ''' BindListControl does.
         ''' </summary>
-        Private Sub BindListControls(ByVal Container As Control, ByVal ds As DataSet)
+        Private Sub HookListControls(ByVal Container As Control)
             For Each ctl As Control In Container.Controls
-                Dim cbo As ComboBox = TryCast(ctl, ComboBox)
-                If cbo IsNot Nothing AndAlso cbo.DataSource Is ds AndAlso cbo.ValueMember.Contains(".") Then
-                    Dim strTable As String = cbo.ValueMember.Split("."c)(0)
-                    Dim strDisplay As String = If(cbo.DisplayMember = "", cbo.ValueMember, cbo.DisplayMember)
-                    Dim strValue As String = cbo.ValueMember.Split("."c)(1)
-                    cbo.DataSource = Nothing
-                    cbo.DisplayMember = strDisplay.Substring(strDisplay.IndexOf(".") + 1)
-                    cbo.ValueMember = strValue
-                    cbo.DataSource = ds.Tables(strTable)
+                If TypeOf ctl Is ComboBox Then
+                    AddHandler CType(ctl, ComboBox).ValueMemberChanged, AddressOf BindListControl
+                    BindListControl(ctl, EventArgs.Empty)
                 End If
-                BindListControls(ctl, ds)
+                HookListControls(ctl)
             Next
+        End Sub
+
+        ''' <summary>
+        ''' Binds a combo box given a data set and "table.column" members to the table itself, as
+        ''' Mono's list controls take no table from the members (they list the table names); the
+        ''' table keeps the binding manager of the data set and table, so picking in the form's
+        ''' own table still moves the form.
+        ''' </summary>
+        Private Sub BindListControl(ByVal sender As Object, ByVal e As EventArgs)
+            Dim cbo As ComboBox = CType(sender, ComboBox)
+            Dim ds As DataSet = TryCast(cbo.DataSource, DataSet)
+            If ds Is Nothing OrElse Not cbo.ValueMember.Contains(".") Then Exit Sub
+            Dim strTable As String = cbo.ValueMember.Split("."c)(0)
+            Dim strDisplay As String = If(cbo.DisplayMember = "", cbo.ValueMember, cbo.DisplayMember)
+            Dim strValue As String = cbo.ValueMember.Split("."c)(1)
+            cbo.DataSource = Nothing
+            cbo.DisplayMember = strDisplay.Substring(strDisplay.IndexOf(".") + 1)
+            cbo.ValueMember = strValue
+            cbo.DataSource = CType(Me.BindingContext, FormBindingContext).Share(ds, strTable)
         End Sub
 
         Protected Overrides Sub OnLoad(ByVal e As EventArgs)
             MyBase.OnLoad(e)
             FitLabels(Me)
+            HookListControls(Me)
             RunLoadData()
         End Sub
 
@@ -78,6 +100,21 @@ Namespace Global.QCRMBase
                 If TypeOf ctl Is Label Then ctl.Height = Math.Max(ctl.Height, TextRenderer.MeasureText("國", ctl.Font).Height)
                 FitLabels(ctl)
             Next
+        End Sub
+
+        ''' <summary>
+        ''' A child of the MDI main form is activated when the main form makes it the active child:
+        ''' Mono raises Activated for an MDI child only when it is first shown, not when the user
+        ''' comes back to it.
+        ''' </summary>
+        Protected Overrides Sub OnActivated(ByVal e As EventArgs)
+            If Me.MdiParent Is Nothing OrElse blnActivatedByParent Then MyBase.OnActivated(e)
+        End Sub
+
+        Friend Sub ActivateAsMdiChild()
+            blnActivatedByParent = True
+            OnActivated(EventArgs.Empty)
+            blnActivatedByParent = False
         End Sub
 
 #Region "Hooks of the forms"
@@ -138,9 +175,19 @@ Namespace Global.QCRMBase
             strTableName = TableName
             objDAL = DAL
             bmBase = Me.BindingContext(ds, TableName)
-            CType(Me.BindingContext, FormBindingContext).Share(ds.Tables(TableName), bmBase)
-            BindListControls(Me, ds)
+            dtBase = ds.Tables(TableName)
+            AddHandler CType(bmBase, CurrencyManager).ItemChanged, AddressOf bmBase_ItemChanged
+            ' Mono binds a control only once its window exists, so a bound control on a page not
+            ' yet shown gets its window now; else it neither shows the row nor writes into it.
+            For Each objBinding As Binding In bmBase.Bindings
+                Dim hWnd As IntPtr = objBinding.Control.Handle
+                RemoveHandler objBinding.Control.Enter, AddressOf BoundControl_Enter
+                AddHandler objBinding.Control.Enter, AddressOf BoundControl_Enter
+                RemoveHandler objBinding.Control.Validated, AddressOf BoundControl_Validated
+                AddHandler objBinding.Control.Validated, AddressOf BoundControl_Validated
+            Next
             ChangeActionMode(ModeOfData(FormActionMode.NoData))
+            AfterMoveTree()
         End Sub
 
         ''' <summary>
@@ -149,28 +196,115 @@ Namespace Global.QCRMBase
         ''' </summary>
         Protected Sub ChangeActionMode(Optional ByVal NewMode As FormActionMode = FormActionMode.Edit)
             _CurrActionMode = NewMode
+            ' The box holding the focus is the one typed in; Mono raises no Enter for the focus a
+            ' form is shown with.
+            If ctlTyping Is Nothing AndAlso bmBase IsNot Nothing Then
+                For Each objBinding As Binding In bmBase.Bindings
+                    If objBinding.Control.Focused Then ctlTyping = objBinding.Control
+                Next
+            End If
             SetBindingUpdate(NewMode = FormActionMode.Add Or NewMode = FormActionMode.Edit)
+            If bmBase IsNot Nothing AndAlso bmBase.Count = 0 Then ClearControlValues()
             SetButtonState()
             RunControlEnabled()
         End Sub
 
         ''' <summary>
         ''' While adding or editing, the bound controls write into the row as they change, so the row
-        ''' holds what they show whenever the form ends its edit; otherwise they only show the row.
+        ''' holds what they show whenever the form ends its edit; only the box being typed in writes
+        ''' once it is validated (Mono's own validation write would clear a refusal), so that its
+        ''' Validating handler still finds the row's former value, and until then the row, shown
+        ''' again as other controls write, leaves it alone. Otherwise the controls only show the row.
         ''' </summary>
         Private Sub SetBindingUpdate(ByVal Editing As Boolean)
             If bmBase Is Nothing Then Exit Sub
             For Each objBinding As Binding In bmBase.Bindings
-                objBinding.DataSourceUpdateMode = If(Editing, DataSourceUpdateMode.OnPropertyChanged, DataSourceUpdateMode.Never)
+                Dim blnTyping As Boolean = Editing AndAlso objBinding.Control Is ctlTyping
+                objBinding.DataSourceUpdateMode = If(Editing And Not blnTyping, DataSourceUpdateMode.OnPropertyChanged, DataSourceUpdateMode.Never)
+                objBinding.ControlUpdateMode = If(blnTyping, ControlUpdateMode.Never, ControlUpdateMode.OnPropertyChanged)
             Next
+        End Sub
+
+        Private ReadOnly Property Editing() As Boolean
+            Get
+                Return _CurrActionMode = FormActionMode.Add Or _CurrActionMode = FormActionMode.Edit
+            End Get
+        End Property
+
+        Private Sub BoundControl_Enter(ByVal sender As Object, ByVal e As EventArgs)
+            ctlTyping = CType(sender, Control)
+            SetBindingUpdate(Editing)
+        End Sub
+
+        Private Sub BoundControl_Validated(ByVal sender As Object, ByVal e As EventArgs)
+            If Editing Then
+                For Each objBinding As Binding In CType(sender, Control).DataBindings
+                    objBinding.WriteValue()
+                Next
+            End If
+            ctlTyping = Nothing
+            SetBindingUpdate(Editing)
         End Sub
 
         ''' <summary>
         ''' The row takes what every bound control holds, as ending an edit does.
         ''' </summary>
         Private Sub WriteControlValues()
+            If blnWriting Then Exit Sub
+            blnWriting = True
+            Try
+                For Each objBinding As Binding In bmBase.Bindings
+                    objBinding.WriteValue()
+                Next
+            Finally
+                blnWriting = False
+            End Try
+        End Sub
+
+        ''' <summary>
+        ''' Mono's EndCurrentEdit, as a form calls it, takes no values from the controls: an added
+        ''' row takes them as the edit ends and puts it into the table.
+        ''' </summary>
+        Private Sub dtBase_RowChanged(ByVal sender As Object, ByVal e As DataRowChangeEventArgs) Handles dtBase.RowChanged
+            If e.Action = DataRowAction.Add And _CurrActionMode = FormActionMode.Add Then WriteControlValues()
+        End Sub
+
+        Private Sub dtBase_Changing(ByVal sender As Object, ByVal e As EventArgs) Handles dtBase.ColumnChanging, dtBase.RowChanging
+            blnRowWritten = True
+        End Sub
+
+        ''' <summary>
+        ''' The row shown again without having been written, as when the form cancels its edit, is
+        ''' shown in the box being typed in as well.
+        ''' </summary>
+        Private Sub bmBase_ItemChanged(ByVal sender As Object, ByVal e As ItemChangedEventArgs)
+            If Not blnRowWritten AndAlso ctlTyping IsNot Nothing Then
+                For Each objBinding As Binding In ctlTyping.DataBindings
+                    objBinding.ReadValue()
+                Next
+            End If
+            blnRowWritten = False
+        End Sub
+
+        ''' <summary>
+        ''' The bound controls show the row again, as the changes given up are not shown again by
+        ''' Mono.
+        ''' </summary>
+        Private Sub ReadControlValues()
             For Each objBinding As Binding In bmBase.Bindings
-                objBinding.WriteValue()
+                objBinding.ReadValue()
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' With no row left the bound controls show nothing (Mono leaves the last row's values):
+        ''' texts empty, no item picked, boxes unchecked.
+        ''' </summary>
+        Private Sub ClearControlValues()
+            For Each objBinding As Binding In bmBase.Bindings
+                Dim objValue As Object = CallByName(objBinding.Control, objBinding.PropertyName, CallType.Get)
+                CallByName(objBinding.Control, objBinding.PropertyName, CallType.Let, _
+                    If(TypeOf objValue Is String, "", If(TypeOf objValue Is Integer, -1, Activator.CreateInstance(objValue.GetType))))
             Next
         End Sub
 
@@ -246,8 +380,10 @@ Namespace Global.QCRMBase
                     SetBindingUpdate(False)
                     bmBase.CancelCurrentEdit()
                     dsBase.Tables(strTableName).RejectChanges()
+                    ReadControlValues()
                     ChangeActionMode(ModeOfData(FormActionMode.NoData))
                     RunAfterCancel()
+                    AfterMoveTree()
                 Case "First"
                     MoveTo(0)
                 Case "Previous"
@@ -272,6 +408,7 @@ Namespace Global.QCRMBase
                     dsBase.AcceptChanges()
                     ChangeActionMode(ModeOfData(FormActionMode.NoData))
                     RunAfterUpdate()
+                    AfterMoveTree()
                 End If
             Catch ex As NoNullAllowedException
                 ShowMessageNoNullAllowed(ex.Message.Split("'"c)(1))
@@ -296,6 +433,7 @@ Namespace Global.QCRMBase
                     ShowErrorMessage(ex.Message)
                 End Try
                 dsBase.Tables(strTableName).RejectChanges()
+                ReadControlValues()
             End If
             ChangeActionMode(ModeOfData(FormActionMode.NoData))
         End Sub
@@ -307,19 +445,22 @@ Namespace Global.QCRMBase
         End Sub
 
         ''' <summary>
-        ''' Before a move: the current row takes what its controls hold.
+        ''' Before a move: the current row takes what its controls hold, and they then only show
+        ''' the row moved to.
         ''' </summary>
         Protected Sub MoveTree()
             If _CurrActionMode = FormActionMode.Add Or _CurrActionMode = FormActionMode.Edit Then
                 WriteControlValues()
                 bmBase.EndCurrentEdit()
             End If
+            SetBindingUpdate(False)
         End Sub
 
         ''' <summary>
         ''' After a move: the form follows the new row and the toolbar its position.
         ''' </summary>
         Protected Sub AfterMoveTree()
+            SetBindingUpdate(Editing)
             RunAfterMove()
             SetButtonState()
         End Sub
