@@ -98,7 +98,6 @@ Namespace Global.System.Data.OleDb
     End Class
 
     Public Class OleDbDataAdapter
-        Private ReadOnly _command As OleDbCommand
         Private ReadOnly _sql As String
         Private ReadOnly _connection As OleDbConnection
 

@@ -14,6 +14,12 @@ Namespace Global.QCRMDBDAL
             Values.Add(Value)
         End Sub
 
+        ''' <summary>A LIKE pattern for a name that contains the value; none for an empty value.</summary>
+        Friend Shared Function PartOf(ByVal Name As String) As String
+            If Name Is Nothing OrElse Name = "" Then Return ""
+            Return "%" & Name & "%"
+        End Function
+
         Friend ReadOnly Property Where() As String
             Get
                 If lstWhere.Count = 0 Then Return ""

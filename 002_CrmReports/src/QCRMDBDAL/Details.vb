@@ -59,7 +59,7 @@ Namespace Global.QCRMDBDAL
             objCriteria.Add("c.PersonID = {0}", PersonID)
             objCriteria.Add("c.PersonID >= {0}", BegID)
             objCriteria.Add("c.PersonID <= {0}", EndID)
-            objCriteria.Add("p.ChnName LIKE {0}", If(PersonName = "", "", "%" & PersonName & "%"))
+            objCriteria.Add("p.ChnName LIKE {0}", Criteria.PartOf(PersonName))
             DBAccess.Fill(ds, "QCF300", "SELECT c.*, p.ChnName FROM QCF300 c LEFT JOIN QCF220 p ON p.PersonID = c.PersonID" & _
                 objCriteria.Where & " ORDER BY c.PersonID", objCriteria.Values.ToArray)
             DBAccess.Fill(ds, "QCF220", "SELECT PersonID, ChnName FROM QCF220 ORDER BY PersonID")

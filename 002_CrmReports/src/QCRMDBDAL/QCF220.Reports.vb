@@ -45,23 +45,18 @@ Namespace Global.QCRMDBDAL
             Dim objCriteria As New Criteria
             objCriteria.Add("q.PersonID >= {0}", BegID)
             objCriteria.Add("q.PersonID <= {0}", EndID)
-            objCriteria.Add("q.ChnName LIKE {0}", PartOf(PersonName))
+            objCriteria.Add("q.ChnName LIKE {0}", Criteria.PartOf(PersonName))
             objCriteria.Add("q.CategoryNo1 = {0}", CategoryNo1)
             objCriteria.Add("q.CategoryNo2 = {0}", CategoryNo2)
             objCriteria.Add(strRelation, RelationID)
             objCriteria.Add("q.LevelNo = {0}", LevelNo)
-            objCriteria.Add("i.IndustryName LIKE {0}", PartOf(IndustryName))
+            objCriteria.Add("i.IndustryName LIKE {0}", Criteria.PartOf(IndustryName))
             objCriteria.Add("d.BegDate >= {0}", BegDate)
             objCriteria.Add("d.EndDate <= {0}", EndDate)
-            objCriteria.Add("e.EduName LIKE {0}", PartOf(EduName))
+            objCriteria.Add("e.EduName LIKE {0}", Criteria.PartOf(EduName))
             Dim ds As New DataSet
             DBAccess.Fill(ds, strTable, strFrom & objCriteria.Where & " ORDER BY q.PersonID" & strOrder, objCriteria.Values.ToArray)
             Return ds
-        End Function
-
-        Private Shared Function PartOf(ByVal Name As String) As String
-            If Name Is Nothing OrElse Name = "" Then Return ""
-            Return "%" & Name & "%"
         End Function
 
     End Class

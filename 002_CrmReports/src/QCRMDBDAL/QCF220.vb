@@ -19,7 +19,7 @@ Namespace Global.QCRMDBDAL
             Dim objCriteria As New Criteria
             objCriteria.Add("q.PersonID >= {0}", BegID)
             objCriteria.Add("q.PersonID <= {0}", EndID)
-            objCriteria.Add("q.ChnName LIKE {0}", If(PersonName = "", "", "%" & PersonName & "%"))
+            objCriteria.Add("q.ChnName LIKE {0}", Criteria.PartOf(PersonName))
             objCriteria.Add("q.CategoryNo1 = {0}", CategoryNo1)
             objCriteria.Add("q.CategoryNo2 = {0}", CategoryNo2)
             objCriteria.Add("q.RelationID = {0}", RelationID)
