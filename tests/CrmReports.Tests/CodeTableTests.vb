@@ -64,4 +64,20 @@ Public Class CodeTableTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CancelledAdd_RefusedOrPlain_LeavesTheGridMovingWithTheForm()
+        Using crm As New CrmDriver, box As New ModalDriver
+            Dim codes As frmCodeTable = PressF8(crm, crm.Form.txRelationID)
+            AddCode(codes, "", "鄰居")
+            codes.RunAction("Cancel")
+            codes.RunAction("First")
+            codes.RunAction("Add")
+            codes.RunAction("Cancel")
+            codes.RunAction("Last")
+            Assert.Equal({"03", "03"}, {codes.txCode.Text, CStr(codes.DataGrid1(codes.DataGrid1.CurrentRowIndex, 0))})
+            AddCode(codes, "04", "鄰居")
+            Assert.Equal(4, crm.Query("SELECT * FROM QCF100").Rows.Count)
+        End Using
+    End Sub
+
 End Class

@@ -278,12 +278,31 @@ Namespace Global.QCRMBase
         ''' shown in the box being typed in as well.
         ''' </summary>
         Private Sub bmBase_ItemChanged(ByVal sender As Object, ByVal e As ItemChangedEventArgs)
+            If e.Index = -1 Then FollowPosition(Me)
             If Not blnRowWritten AndAlso ctlTyping IsNot Nothing Then
                 For Each objBinding As Binding In ctlTyping.DataBindings
                     objBinding.ReadValue()
                 Next
             End If
             blnRowWritten = False
+        End Sub
+
+        ''' <summary>
+        ''' Mono's grid keeps its current row when that row goes, as a cancelled add takes it, and
+        ''' fails on the next move; bound again, it follows the form's position.
+        ''' </summary>
+        Private Sub FollowPosition(ByVal Container As Control)
+            For Each ctl As Control In Container.Controls
+                Dim grid As DataGrid = TryCast(ctl, DataGrid)
+                If grid IsNot Nothing AndAlso grid.DataSource IsNot Nothing Then
+                    Dim bm As BindingManagerBase = Me.BindingContext(grid.DataSource, grid.DataMember)
+                    If grid.CurrentRowIndex >= bm.Count And bm.Count > 0 Then
+                        grid.SetDataBinding(grid.DataSource, grid.DataMember)
+                        grid.CurrentRowIndex = bm.Position
+                    End If
+                End If
+                FollowPosition(ctl)
+            Next
         End Sub
 
         ''' <summary>
