@@ -127,9 +127,14 @@ Public Class PeopleTests
             Dim f As frmQCF220 = crm.Form
             AddPerson(f, "王小明")
             f.RunAction("Add")
-            Assert.True(Validating(f, f.txPersonID, "0001"))
+            f.txPersonID.Focus()
+            f.txPersonID.Text = "0001"
+            ' Leaves the box with a click on 中文名字, the press passing through the message loop.
+            Dim press As Message = Message.Create(f.txChnName.Handle, &H201, New IntPtr(1), IntPtr.Zero)
+            If Not Application.FilterMessage(press) Then GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txChnName, {press})
             Assert.Equal({"人員編號輸入重覆"}, box.Messages)
-            Assert.Equal("", f.txPersonID.Text)
+            Assert.Equal({"", "True", "True"}, {f.txPersonID.Text, CStr(f.txPersonID.Focused), CStr(f.butFindNo.Visible)})
+            Assert.Equal(1, crm.Query("SELECT * FROM QCF220").Rows.Count)
             Assert.False(Validating(f, f.txPersonID, "0002"))
             Assert.Equal(1, crm.Query("SELECT * FROM QCF220 WHERE PersonID = '0002'").Rows.Count)
             Assert.True(Validating(f, f.txPersonID, "0001"))

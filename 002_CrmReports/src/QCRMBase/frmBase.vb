@@ -8,6 +8,7 @@ Namespace Global.QCRMBase
     ''' </summary>
     Public Class frmBase
         Inherits Form
+        Implements IMessageFilter
 
         Private WithEvents tbrAction As New ToolStrip
         Private WithEvents bmBase As BindingManagerBase
@@ -88,8 +89,28 @@ Namespace Global.QCRMBase
             MyBase.OnLoad(e)
             FitLabels(Me)
             HookListControls(Me)
+            Application.AddMessageFilter(Me)
             RunLoadData()
         End Sub
+
+        Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+            Application.RemoveMessageFilter(Me)
+            MyBase.OnFormClosed(e)
+        End Sub
+
+        ''' <summary>
+        ''' Mono checks the box being left twice for one click on a text box: as the text box takes
+        ''' the focus, and again as it handles the press, which runs a refusing check a second time
+        ''' on what the first left in the box. The click moves the focus here once; a refused press
+        ''' goes no further, and the refused box takes back the focus that its message took.
+        ''' </summary>
+        Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Dim ctl As Control = Control.FromHandle(m.HWnd)
+            If m.Msg <> &H201 OrElse ctl Is Nothing OrElse ctl.GetType() IsNot GetType(TextBox) OrElse ctl.Focused OrElse ctl.FindForm() IsNot Me Then Return False
+            If ctl.Focus() Then Return False
+            If ActiveControl IsNot Nothing Then ActiveControl.Focus()
+            Return True
+        End Function
 
         ''' <summary>
         ''' Mono draws no text in a label lower than one line of it, and Chinese glyphs come from a
