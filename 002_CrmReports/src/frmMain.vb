@@ -1,6 +1,6 @@
 ''' <summary>
-''' The CRM's main window: its menu opens person maintenance as a child window and the report
-''' dialogs that no other form opens.
+''' The CRM's main window: its menu opens person maintenance as a child window, and the
+''' business cards of all people and the report dialogs that no other form opens.
 ''' </summary>
 Public Class frmMain
     Inherits QCRMBase.MDIFormBase
@@ -14,6 +14,7 @@ Public Class frmMain
         Me.WindowState = FormWindowState.Maximized
         Dim mnuData As New ToolStripMenuItem("資料維護")
         mnuData.DropDownItems.Add("人員基本資料", Nothing, AddressOf mnuQCF220_Click).Name = "mnuQCF220"
+        mnuData.DropDownItems.Add("名片資料", Nothing, AddressOf mnuQCF300_Click).Name = "mnuQCF300"
         Dim mnuReport As New ToolStripMenuItem("報表")
         mnuReport.DropDownItems.Add("人員報表 (QCF223)", Nothing, AddressOf mnuQCF223_Click).Name = "mnuQCF223"
         mnuReport.DropDownItems.Add("人員行業報表 (QCF224)", Nothing, AddressOf mnuQCF224_Click).Name = "mnuQCF224"
@@ -26,6 +27,11 @@ Public Class frmMain
         Dim frm As New frmQCF220
         frm.MdiParent = Me
         frm.Show()
+    End Sub
+
+    Private Sub mnuQCF300_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim frm As New frmQCF300
+        frm.ShowDialog()
     End Sub
 
     Private Sub mnuQCF223_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -413,14 +413,14 @@ Public Class DetailTests
     End Sub
 
     <Fact>
-    Public Sub Card_WithoutAPerson_TheQueryAndItsLookupPickTheCardsShown()
+    Public Sub Cards_FromTheMenu_AllListedAndTheQueryAndItsLookupPickTheCardsShown()
         Using crm As New CrmDriver
             Dim f As frmQCF220 = crm.Form
             AddPerson(f, "王小明")
             AddPerson(f, "李大華")
             crm.Query("INSERT INTO QCF300 (PersonID, Notes) VALUES ('0001', 'a'); INSERT INTO QCF300 (PersonID, Notes) VALUES ('0002', 'b')")
             Dim shown As New List(Of String)
-            Dim d As New Dialog(Sub() Call New frmQCF300().ShowDialog(),
+            Dim d As New Dialog(Sub() crm.ClickMenu("mnuQCF300"),
                 Sub(dlg)
                     Dim q As frmQCF300 = CType(dlg, frmQCF300)
                     Assert.True(ToolButton(q, "Search").Visible)
