@@ -166,7 +166,7 @@ INSERT INTO QCF150 (EduNo, EduName) VALUES ('U', N'大學')
 INSERT INTO QCF150 (EduNo, EduName) VALUES ('M', N'碩士')
 GO
 
--- The reports of a person's dealings (job C5): visits (QCF240), wedding and funeral courtesies
+-- The reports of a person's dealings: visits (QCF240), wedding and funeral courtesies
 -- (QCF260) and gift money received and given (QCF270); dates as yyyy/MM/dd text.
 CREATE TABLE QCF240 (PersonID varchar(10) NOT NULL, VisitDate varchar(10) NULL, Subject nvarchar(50) NULL, Content nvarchar(200) NULL, Notes nvarchar(200) NULL)
 GO

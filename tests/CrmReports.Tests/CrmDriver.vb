@@ -47,6 +47,18 @@ Friend Class CrmDriver
     End Function
 
     ''' <summary>
+    ''' Adds a person through frmQCF220 and leaves him current.
+    ''' </summary>
+    Public Shared Sub AddPerson(ByVal f As frmQCF220, ByVal name As String, Optional ByVal relation As String = "01", Optional ByVal category As String = "A", Optional ByVal category2 As String = "")
+        f.RunAction("Add")
+        f.txChnName.Text = name
+        f.txRelationID.Text = relation
+        f.txCategoryNo1.Text = category
+        f.txCategoryNo2.Text = category2
+        f.RunAction("Save")
+    End Sub
+
+    ''' <summary>
     ''' Runs SQL straight against the database.
     ''' </summary>
     Public Function Query(ByVal sql As String) As DataTable

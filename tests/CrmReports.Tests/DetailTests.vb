@@ -1,21 +1,11 @@
 Imports System.ComponentModel
+Imports CrmReports.Tests.CrmDriver
 
 ''' <summary>
 ''' The detail dialogs frmQCF220's buttons open (family, experience, relationships, education,
 ''' photo, business card), each driven as a user drives it, and what frmQCF220 shows after.
 ''' </summary>
 Public Class DetailTests
-
-    ''' <summary>
-    ''' Adds a person through frmQCF220 and leaves him current.
-    ''' </summary>
-    Private Shared Sub AddPerson(ByVal f As frmQCF220, ByVal name As String)
-        f.RunAction("Add")
-        f.txChnName.Text = name
-        f.txRelationID.Text = "01"
-        f.txCategoryNo1.Text = "A"
-        f.RunAction("Save")
-    End Sub
 
     ''' <summary>
     ''' Clicks a button of frmQCF220, on its tab page (or opens a dialog otherwise), and runs the

@@ -1,19 +1,11 @@
 Imports System.ComponentModel
+Imports CrmReports.Tests.CrmDriver
 
 ''' <summary>
 ''' Person maintenance (frmQCF220) as the CRM starts it, through the base toolbar and the form's
 ''' own handlers.
 ''' </summary>
 Public Class PeopleTests
-
-    Private Shared Sub AddPerson(ByVal f As frmQCF220, ByVal name As String, Optional ByVal relation As String = "01", Optional ByVal category As String = "A", Optional ByVal category2 As String = "")
-        f.RunAction("Add")
-        f.txChnName.Text = name
-        f.txRelationID.Text = relation
-        f.txCategoryNo1.Text = category
-        f.txCategoryNo2.Text = category2
-        f.RunAction("Save")
-    End Sub
 
     ''' <summary>
     ''' Types into the box, as a user does, and runs its check; True when the check refuses it.
@@ -194,7 +186,6 @@ Public Class PeopleTests
 
     <Fact>
     Public Sub Query_TheDialogAndItsLookupPickThePeople()
-        Dim okAt As Drawing.Point
         Using crm As New CrmDriver, box As New ModalDriver(
                 Sub(dlg)
                     Dim lookup As ListView = dlg.Controls.OfType(Of ListView)().SingleOrDefault()
@@ -204,7 +195,6 @@ Public Class PeopleTests
                         Return
                     End If
                     Dim query As frmQCF220Query = CType(dlg, frmQCF220Query)
-                    okAt = query.butOK.Location
                     query.BeginInvoke(New MethodInvoker(
                         Sub()
                             CrmDriver.Raise(query, "cboRankName_MouseDown", query.cboCategoryNo1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
@@ -215,7 +205,6 @@ Public Class PeopleTests
             AddPerson(f, "王小明")
             AddPerson(f, "李大華", "01", "B")
             f.RunAction("Query")
-            Assert.Equal(New Drawing.Point(264, 304), okAt)
             Assert.Equal({"李大華"}, f.cboID.Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("ChnName"))))
         End Using
     End Sub

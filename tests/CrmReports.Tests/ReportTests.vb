@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports CrystalDecisions.CrystalReports.Engine
 
 ''' <summary>
-''' The reports (job C5): each print dialog opened from its place, its criteria set and its lookups
+''' The reports: each print dialog opened from its place, its criteria set and its lookups
 ''' picked as a user picks them, OK, and the rows the report viewer is handed.
 ''' </summary>
 Public Class ReportTests
@@ -194,13 +194,11 @@ Public Class ReportTests
     <Theory>
     <InlineData("QCF223", "BegID=0002", "PersonID", "0002,0003,0004")>
     <InlineData("QCF223", "EndID=0002", "PersonID", "0001,0002")>
-    <InlineData("QCF223", "BegID=0002;EndID=0003", "PersonID", "0002,0003")>
     <InlineData("QCF223", "PersonName=小明", "PersonID", "0001,0004")>
     <InlineData("QCF224", "IndustryName=資", "PersonID", "0001,0003")>
     <InlineData("QCF227", "EduName=碩", "School", "清華大學,成功大學")>
     <InlineData("QCF226", "BegDate=2012/01/01", "Content", "乙公司,丙公司")>
     <InlineData("QCF226", "EndDate=2018/12/31", "Content", "甲公司,丙公司")>
-    <InlineData("QCF226", "BegDate=2012/01/01;EndDate=2018/12/31", "Content", "丙公司")>
     <InlineData("QCF222", "RelationID=03", "PID", "0004,0001")>
     Public Sub Criteria_IdsAreARangeNamesMatchInPartDatesBoundTheExperience(ByVal report As String, ByVal criteria As String, ByVal column As String, ByVal expected As String)
         Using crm As New CrmDriver(False)

@@ -17,9 +17,16 @@ Namespace Global.QCRMDBDAL
 
         Public Function CreateDataSet() As DataSet
             Dim ds As New DataSet
-            DBAccess.Fill(ds, TableName, "SELECT " & CodeField & ", " & NameField & " FROM " & TableName & " ORDER BY " & CodeField)
+            Fill(ds)
             Return ds
         End Function
+
+        ''' <summary>
+        ''' Adds the codes and names, by code, to the data set as a table of the code table's name.
+        ''' </summary>
+        Friend Sub Fill(ByVal ds As DataSet)
+            DBAccess.Fill(ds, TableName, "SELECT " & CodeField & ", " & NameField & " FROM " & TableName & " ORDER BY " & CodeField)
+        End Sub
 
         Public Overrides Function Update(ByVal ds As DataSet) As Boolean
             Return DBAccess.SaveTable(ds, TableName, New String() {CodeField})

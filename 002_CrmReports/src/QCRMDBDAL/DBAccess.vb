@@ -31,6 +31,14 @@ Namespace Global.QCRMDBDAL
             End Using
         End Sub
 
+        ''' <summary>
+        ''' Fills the data set's table of the given name with the distinct non-empty values of a
+        ''' column of a database table, in order.
+        ''' </summary>
+        Friend Shared Sub FillDistinct(ByVal ds As DataSet, ByVal Name As String, ByVal TableName As String, ByVal ColumnName As String)
+            Fill(ds, Name, "SELECT DISTINCT [" & ColumnName & "] FROM " & TableName & " WHERE [" & ColumnName & "] <> '' ORDER BY [" & ColumnName & "]")
+        End Sub
+
         Friend Shared Function GetTable(ByVal SQL As String, ByVal ParamArray Values() As Object) As DataTable
             Dim ds As New DataSet
             Fill(ds, "Table", SQL, Values)

@@ -109,10 +109,6 @@ Namespace Global.QCRMDBDAL
             DBAccess.Fill(ds, strTable, SQL & objCriteria.Where, objCriteria.Values.ToArray)
         End Sub
 
-        Protected Shared Sub FillList(ByVal ds As DataSet, ByVal ColumnName As String, ByVal TableName As String)
-            DBAccess.Fill(ds, ColumnName, "SELECT DISTINCT " & ColumnName & " FROM " & TableName & " WHERE " & ColumnName & " <> '' ORDER BY " & ColumnName)
-        End Sub
-
         Public Overrides Function Update(ByVal ds As DataSet) As Boolean
             Return DBAccess.SaveTable(ds, strTable, strKeys)
         End Function
@@ -128,7 +124,7 @@ Namespace Global.QCRMDBDAL
         Public Function CreateDataSet() As DataSet
             Dim ds As New DataSet
             FillDetail(ds, "SELECT d.* FROM QCF302 d")
-            FillList(ds, "Relation", "QCF302")
+            DBAccess.FillDistinct(ds, "Relation", "QCF302", "Relation")
             Return ds
         End Function
     End Class
@@ -157,7 +153,7 @@ Namespace Global.QCRMDBDAL
         Public Function CreateDataSet() As DataSet
             Dim ds As New dsQCF304
             FillDetail(ds, "SELECT d.*, p.ChnName, n.RelationName FROM QCF304 d LEFT JOIN QCF220 p ON p.PersonID = d.PID LEFT JOIN QCF100 n ON n.RelationID = d.RelationID")
-            DBAccess.Fill(ds, "QCF100", "SELECT RelationID, RelationName FROM QCF100 ORDER BY RelationID")
+            Call New CodeTable("QCF100", "RelationID", "RelationName").Fill(ds)
             DBAccess.Fill(ds, "QCF220", "SELECT PersonID, ChnName FROM QCF220 ORDER BY PersonID")
             Return ds
         End Function
@@ -173,9 +169,9 @@ Namespace Global.QCRMDBDAL
         Public Function CreateDataSet() As DataSet
             Dim ds As New DataSet
             FillDetail(ds, "SELECT d.*, e.EduName FROM QCF305 d LEFT JOIN QCF150 e ON e.EduNo = d.EduNo")
-            DBAccess.Fill(ds, "QCF150", "SELECT EduNo, EduName FROM QCF150 ORDER BY EduNo")
-            FillList(ds, "School", "QCF305")
-            FillList(ds, "ColDepartment", "QCF305")
+            Call New CodeTable("QCF150", "EduNo", "EduName").Fill(ds)
+            DBAccess.FillDistinct(ds, "School", "QCF305", "School")
+            DBAccess.FillDistinct(ds, "ColDepartment", "QCF305", "ColDepartment")
             Return ds
         End Function
     End Class

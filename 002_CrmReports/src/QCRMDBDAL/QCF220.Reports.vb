@@ -37,19 +37,9 @@ Namespace Global.QCRMDBDAL
                         " LEFT JOIN QCF150 e ON e.EduNo = d.EduNo"
                     strOrder = ", d.EduNo"
                 Case Else
-                    strFrom = "SELECT q.*, r.RelationName, c1.CategoryName1, c2.CategoryName2, l.LevelName, i.IndustryName, e.EduName FROM QCF220 q" & _
-                        " LEFT JOIN QCF100 r ON r.RelationID = q.RelationID LEFT JOIN QCF110 c1 ON c1.CategoryNo1 = q.CategoryNo1" & _
-                        " LEFT JOIN QCF120 c2 ON c2.CategoryNo2 = q.CategoryNo2 LEFT JOIN QCF130 l ON l.LevelNo = q.LevelNo" & _
-                        " LEFT JOIN QCF140 i ON i.IndustryNo = q.IndustryNo LEFT JOIN QCF150 e ON e.EduNo = q.EduNo"
+                    strFrom = PeopleSelect
             End Select
-            Dim objCriteria As New Criteria
-            objCriteria.Add("q.PersonID >= {0}", BegID)
-            objCriteria.Add("q.PersonID <= {0}", EndID)
-            objCriteria.Add("q.ChnName LIKE {0}", Criteria.PartOf(PersonName))
-            objCriteria.Add("q.CategoryNo1 = {0}", CategoryNo1)
-            objCriteria.Add("q.CategoryNo2 = {0}", CategoryNo2)
-            objCriteria.Add(strRelation, RelationID)
-            objCriteria.Add("q.LevelNo = {0}", LevelNo)
+            Dim objCriteria As Criteria = PeopleCriteria(strRelation)
             objCriteria.Add("i.IndustryName LIKE {0}", Criteria.PartOf(IndustryName))
             objCriteria.Add("d.BegDate >= {0}", BegDate)
             objCriteria.Add("d.EndDate <= {0}", EndDate)

@@ -16,28 +16,40 @@ Namespace Global.QCRMDBDAL
         ''' </summary>
         Public Function CreateDataSet() As DataSet
             Dim ds As New DataSet
+            Dim objCriteria As Criteria = PeopleCriteria("q.RelationID = {0}")
+            DBAccess.Fill(ds, "QCF220", PeopleSelect & objCriteria.Where & " ORDER BY q.PersonID", objCriteria.Values.ToArray)
+            For Each strColumn As String In New String() {"Belieft", "Clan", "Blood"}
+                DBAccess.FillDistinct(ds, strColumn, "QCF220", strColumn)
+            Next
+            For Each strCode As String In New String() {"QCF100:RelationID:RelationName", "QCF110:CategoryNo1:CategoryName1", "QCF120:CategoryNo2:CategoryName2", _
+                                                        "QCF130:LevelNo:LevelName", "QCF140:IndustryNo:IndustryName", "QCF150:EduNo:EduName"}
+                Dim strPart() As String = strCode.Split(":"c)
+                Call New CodeTable(strPart(0), strPart(1), strPart(2)).Fill(ds)
+            Next
+            Return ds
+        End Function
+
+        ''' <summary>
+        ''' The people with the names of their codes, for CreateDataSet and the people's reports.
+        ''' </summary>
+        Private Const PeopleSelect As String = "SELECT q.*, r.RelationName, c1.CategoryName1, c2.CategoryName2, l.LevelName, i.IndustryName, e.EduName FROM QCF220 q" & _
+            " LEFT JOIN QCF100 r ON r.RelationID = q.RelationID LEFT JOIN QCF110 c1 ON c1.CategoryNo1 = q.CategoryNo1" & _
+            " LEFT JOIN QCF120 c2 ON c2.CategoryNo2 = q.CategoryNo2 LEFT JOIN QCF130 l ON l.LevelNo = q.LevelNo" & _
+            " LEFT JOIN QCF140 i ON i.IndustryNo = q.IndustryNo LEFT JOIN QCF150 e ON e.EduNo = q.EduNo"
+
+        ''' <summary>
+        ''' The criteria set on the people (q), the relation's condition as given.
+        ''' </summary>
+        Private Function PeopleCriteria(ByVal Relation As String) As Criteria
             Dim objCriteria As New Criteria
             objCriteria.Add("q.PersonID >= {0}", BegID)
             objCriteria.Add("q.PersonID <= {0}", EndID)
             objCriteria.Add("q.ChnName LIKE {0}", Criteria.PartOf(PersonName))
             objCriteria.Add("q.CategoryNo1 = {0}", CategoryNo1)
             objCriteria.Add("q.CategoryNo2 = {0}", CategoryNo2)
-            objCriteria.Add("q.RelationID = {0}", RelationID)
+            objCriteria.Add(Relation, RelationID)
             objCriteria.Add("q.LevelNo = {0}", LevelNo)
-            DBAccess.Fill(ds, "QCF220", "SELECT q.*, r.RelationName, c1.CategoryName1, c2.CategoryName2, l.LevelName, i.IndustryName, e.EduName FROM QCF220 q" & _
-                " LEFT JOIN QCF100 r ON r.RelationID = q.RelationID LEFT JOIN QCF110 c1 ON c1.CategoryNo1 = q.CategoryNo1" & _
-                " LEFT JOIN QCF120 c2 ON c2.CategoryNo2 = q.CategoryNo2 LEFT JOIN QCF130 l ON l.LevelNo = q.LevelNo" & _
-                " LEFT JOIN QCF140 i ON i.IndustryNo = q.IndustryNo LEFT JOIN QCF150 e ON e.EduNo = q.EduNo" & _
-                objCriteria.Where & " ORDER BY q.PersonID", objCriteria.Values.ToArray)
-            For Each strColumn As String In New String() {"Belieft", "Clan", "Blood"}
-                DBAccess.Fill(ds, strColumn, DistinctValues(strColumn))
-            Next
-            For Each strCode As String In New String() {"QCF100:RelationID:RelationName", "QCF110:CategoryNo1:CategoryName1", "QCF120:CategoryNo2:CategoryName2", _
-                                                        "QCF130:LevelNo:LevelName", "QCF140:IndustryNo:IndustryName", "QCF150:EduNo:EduName"}
-                Dim strPart() As String = strCode.Split(":"c)
-                DBAccess.Fill(ds, strPart(0), "SELECT " & strPart(1) & ", " & strPart(2) & " FROM " & strPart(0) & " ORDER BY " & strPart(1))
-            Next
-            Return ds
+            Return objCriteria
         End Function
 
         ''' <summary>
@@ -45,12 +57,8 @@ Namespace Global.QCRMDBDAL
         ''' </summary>
         Public Function CreateDs(ByVal ColumnName As String) As DataSet
             Dim ds As New DataSet
-            DBAccess.Fill(ds, "QCF220", DistinctValues(ColumnName))
+            DBAccess.FillDistinct(ds, "QCF220", "QCF220", ColumnName)
             Return ds
-        End Function
-
-        Private Shared Function DistinctValues(ByVal ColumnName As String) As String
-            Return "SELECT DISTINCT [" & ColumnName & "] FROM QCF220 WHERE [" & ColumnName & "] <> '' ORDER BY [" & ColumnName & "]"
         End Function
 
         ''' <summary>
