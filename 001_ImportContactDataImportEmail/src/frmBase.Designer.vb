@@ -49,6 +49,7 @@ Partial Class frmBase
 		Me.butNext.AdjustImageLocation = New System.Drawing.Point(0, 0)
 		Me.butNext.BtnShape = MyXPButton.emunType.BtnShape.Rectangle
 		Me.butNext.BtnStyle = MyXPButton.emunType.XPStyle.BackSolid
+		Me.butNext.DialogResult = System.Windows.Forms.DialogResult.Yes
 		Me.butNext.Location = New System.Drawing.Point(328, 264)
 		Me.butNext.Name = "butNext"
 		Me.butNext.Size = New System.Drawing.Size(72, 24)
@@ -60,6 +61,7 @@ Partial Class frmBase
 		Me.butPrior.AdjustImageLocation = New System.Drawing.Point(0, 0)
 		Me.butPrior.BtnShape = MyXPButton.emunType.BtnShape.Rectangle
 		Me.butPrior.BtnStyle = MyXPButton.emunType.XPStyle.BackSolid
+		Me.butPrior.DialogResult = System.Windows.Forms.DialogResult.Yes
 		Me.butPrior.Location = New System.Drawing.Point(248, 264)
 		Me.butPrior.Name = "butPrior"
 		Me.butPrior.Size = New System.Drawing.Size(72, 24)

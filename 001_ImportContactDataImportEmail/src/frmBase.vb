@@ -44,12 +44,10 @@ Public Class frmBase
 	Private Sub butPrior_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butPrior.Click
 		' On a modal dialog a non-None DialogResult closes the form after this handler, whether or
 		' not the event is raised.
-		Me.DialogResult = DialogResult.Yes
 		If BeforeButtonClick() = True Then RaiseEvent ClickPriorButton(sender)
 	End Sub
 
 	Private Sub butNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butNext.Click
-		Me.DialogResult = DialogResult.Yes
 		If BeforeButtonClick() = True Then RaiseEvent ClickNextButton(sender)
 	End Sub
 

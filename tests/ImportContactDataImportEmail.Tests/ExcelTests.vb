@@ -44,26 +44,23 @@ Public Class ExcelTests
         End Using
     End Sub
 
-    Private Shared Function ShowExcel2(ByVal info As SettingInfo) As frmExcel2
-        info.List("ConnectionString") = New ExcelHelper With {.FileName = Workbook()}.GetConnectionString()
-        info.List("SheetName") = "People"
-        Return ModalDriver.Show(Of frmExcel2)(info)
-    End Function
-
     <Fact>
     Public Sub Excel2_ShowsTheHeaderAndRowsAndRequiresTheKeyFields()
         Dim info As New SettingInfo
-        Using driver As New ModalDriver(Nothing), page As frmExcel2 = ShowExcel2(info)
+        info.List("ConnectionString") = New ExcelHelper With {.FileName = Workbook()}.GetConnectionString()
+        info.List("SheetName") = "People"
+        Using driver As New ModalDriver(ModalDriver.ThenAbort(Of frmExcel2)(
+                Sub(p)
+                    p.cboPersonID.SelectedIndex = 1
+                    p.cboChnName.SelectedIndex = 2
+                    p.butNext.PerformClick()
+                End Sub)), page As New frmExcel2 With {.SetInfo = info}
+            Assert.Equal(DialogResult.Abort, page.ShowDialog())
             Dim grid As DataTable = CType(page.DataGrid1.DataSource, DataTable)
             Assert.Equal({"編號", "姓名", "郵件", "郵遞區號", "住址"}, grid.Rows(0).ItemArray)
             Assert.Equal("周二", grid.Rows(2)(1))
             Assert.Equal(6, page.cboEmail.Items.Count)
-
-            page.cboPersonID.SelectedIndex = 1
-            page.cboChnName.SelectedIndex = 2
-            page.butNext.PerformClick()
             Assert.Equal({"請選擇 Email 欄位"}, driver.Messages)
-            Assert.Equal(DialogResult.None, page.DialogResult)
             Assert.Equal("", info.PersonID)
         End Using
     End Sub

@@ -126,24 +126,25 @@ Public Class ImportTests
     Public Sub SqlServer1_RefusesAWrongLoginAndMissingEntries()
         CrmDatabase.Clear()
         Dim info As New SettingInfo
-        Using driver As New ModalDriver(Nothing), page As frmSQLServer1 = ModalDriver.Show(Of frmSQLServer1)(info)
-            page.rbtSQLAuth.Checked = True
-            page.butTest.PerformClick()
-            page.txtServer.Text = "127.0.0.1," & CrmDatabase.Port
-            page.butTest.PerformClick()
-            page.txtDataBase.Text = "Source"
-            page.butTest.PerformClick()
-            page.txtUser.Text = "sa"
-            page.txtPwd.Text = "wrong"
-            page.butNext.PerformClick()
-            Assert.Equal(DialogResult.None, page.DialogResult)
+        Using driver As New ModalDriver(ModalDriver.ThenAbort(Of frmSQLServer1)(
+                Sub(page)
+                    page.rbtSQLAuth.Checked = True
+                    page.butTest.PerformClick()
+                    page.txtServer.Text = "127.0.0.1," & CrmDatabase.Port
+                    page.butTest.PerformClick()
+                    page.txtDataBase.Text = "Source"
+                    page.butTest.PerformClick()
+                    page.txtUser.Text = "sa"
+                    page.txtPwd.Text = "wrong"
+                    page.butNext.PerformClick()
+                    page.txtPwd.Text = "crm"
+                    page.butTest.PerformClick()
+                End Sub)), form As New frmSQLServer1 With {.SetInfo = info}
+            Assert.Equal(DialogResult.Abort, form.ShowDialog())
             Assert.Equal({"請輸入SQL Server名稱", "請輸入資料庫名稱", "請輸入使用者帳戶"}, driver.Messages.Take(3))
             Assert.StartsWith("測試連線失敗" & vbCrLf & "Login failed for user 'sa'", driver.Messages(3))
-            Assert.Empty(info.List)
-
-            page.txtPwd.Text = "crm"
-            page.butTest.PerformClick()
             Assert.Equal("測試連線資料庫 : Source 成功.", driver.Messages(4))
+            Assert.Empty(info.List)
         End Using
     End Sub
 

@@ -48,6 +48,22 @@ Friend Class ModalDriver
         Return page
     End Function
 
+    ''' <summary>
+    ''' A handler that runs the step on a page shown with ShowDialog, as Helper.Start shows it, and
+    ''' closes the page with Abort once its loop has handled the driver's next ticks: ShowDialog returns
+    ''' Abort only if the step left the page open.
+    ''' </summary>
+    Public Shared Function ThenAbort(Of T As Form)(ByVal [step] As Action(Of T)) As Action(Of Form)
+        Return Sub(f)
+                   [step](CType(f, T))
+                   Dim later As New Timer With {.Interval = 300, .Enabled = True}
+                   AddHandler later.Tick, Sub()
+                                              later.Dispose()
+                                              f.DialogResult = DialogResult.Abort
+                                          End Sub
+               End Sub
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         _timer.Dispose()
     End Sub

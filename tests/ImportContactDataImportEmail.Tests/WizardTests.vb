@@ -45,24 +45,24 @@ Public Class WizardTests
     <Fact>
     Public Sub Text1_RefusesAnEmptyFileName()
         Dim info As New SettingInfo
-        Using driver As New ModalDriver(Nothing), form As frmText1 = ModalDriver.Show(Of frmText1)(info)
-            form.butNext.PerformClick()
+        Using driver As New ModalDriver(ModalDriver.ThenAbort(Of frmText1)(Sub(page) page.butNext.PerformClick())), form As New frmText1 With {.SetInfo = info}
+            Assert.Equal(DialogResult.Abort, form.ShowDialog())
             Assert.Equal({"請輸入檔案名稱"}, driver.Messages)
-            Assert.Equal(DialogResult.None, form.DialogResult)
             Assert.Empty(info.List)
         End Using
     End Sub
 
-    Private Shared Function ShowText2(ByVal info As SettingInfo) As frmText2
+    Private Shared Function Text2Info() As SettingInfo
+        Dim info As New SettingInfo
         info.List("FilePath") = CsvFile()
         info.List("QuoteText") = ","
-        Return ModalDriver.Show(Of frmText2)(info)
+        Return info
     End Function
 
     <Fact>
     Public Sub Text2_MapsTheChosenColumnsAndShowsTheFile()
-        Dim info As New SettingInfo
-        Using form As frmText2 = ShowText2(info)
+        Dim info As SettingInfo = Text2Info()
+        Using form As frmText2 = ModalDriver.Show(Of frmText2)(info)
             Dim grid As DataTable = CType(form.DataGrid1.DataSource, DataTable)
             Assert.Equal(2, grid.Rows.Count)
             Assert.Equal("李大華", grid.Rows(1)(1))
@@ -80,13 +80,15 @@ Public Class WizardTests
 
     <Fact>
     Public Sub Text2_RequiresPersonIDChineseNameAndEmail()
-        Dim info As New SettingInfo
-        Using driver As New ModalDriver(Nothing), form As frmText2 = ShowText2(info)
-            form.cboPersonID.SelectedIndex = 1
-            form.cboEmail.SelectedIndex = 3
-            form.butNext.PerformClick()
+        Dim info As SettingInfo = Text2Info()
+        Using driver As New ModalDriver(ModalDriver.ThenAbort(Of frmText2)(
+                Sub(page)
+                    page.cboPersonID.SelectedIndex = 1
+                    page.cboEmail.SelectedIndex = 3
+                    page.butNext.PerformClick()
+                End Sub)), form As New frmText2 With {.SetInfo = info}
+            Assert.Equal(DialogResult.Abort, form.ShowDialog())
             Assert.Equal({"請選擇中文名字的欄位"}, driver.Messages)
-            Assert.Equal(DialogResult.None, form.DialogResult)
             Assert.Equal("", info.PersonID)
         End Using
     End Sub
