@@ -60,10 +60,10 @@ Namespace Global.QCRMBase
             Me.FormBorderStyle = FormBorderStyle.FixedDialog
             Me.MaximizeBox = False
             Me.MinimizeBox = False
-            GroupBox1.Location = New Point(24, 56)
-            butOK.Size = New Size(75, 24)
+            GroupBox1.Bounds = New Rectangle(24, 56, 384, 104)
+            butOK.Bounds = New Rectangle(256, 176, 75, 24)
             butOK.Text = "確定"
-            butCancel.Size = New Size(75, 24)
+            butCancel.Bounds = New Rectangle(336, 176, 75, 24)
             butCancel.Text = "取消"
             butCancel.DialogResult = DialogResult.Cancel
             Me.CancelButton = butCancel
