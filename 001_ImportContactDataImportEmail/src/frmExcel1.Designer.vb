@@ -99,7 +99,7 @@ Partial Class frmExcel1
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.DefaultExt = "mdb"
+        Me.OpenFileDialog1.DefaultExt = "xls"
         Me.OpenFileDialog1.Filter = "Microsoft Excel 檔案 (*.xls)|*.xls"
         '
         'txtSheetName

@@ -256,6 +256,8 @@ Public Class frmExcel2
             objCmd.Fill(objDataSet)
         Catch ex As Exception
             MessageBox.Show("選擇的工作表不存在", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' With no columns to map, the page can only go back.
+            butNext.Enabled = False
             Exit Sub
         End Try
 

@@ -123,9 +123,9 @@ Public Class frmExcel3
 
             ' PersonID is the last column added, so it goes in slot 27 even though it is filled
             ' first.
-            dr(27) = IIf(IntPersonID >= 0, data.Rows(i)(IntPersonID), "")
-            dr(0) = IIf(IntChnName >= 0, data.Rows(i)(IntChnName), "")
-            dr(1) = IIf(IntEmail >= 0, data.Rows(i)(IntEmail), "")
+            dr(27) = If(IntPersonID >= 0, data.Rows(i)(IntPersonID), "")
+            dr(0) = If(IntChnName >= 0, data.Rows(i)(IntChnName), "")
+            dr(1) = If(IntEmail >= 0, data.Rows(i)(IntEmail), "")
             If IntEngName >= 0 Then
                 dr(2) = data.Rows(i)(IntEngName)
             Else

@@ -119,9 +119,10 @@ Public Class frmSQLServer2
         Me.connectionString = SetInfo.List.Item("ConnectionString").ToString
 
         ' Binding cbxTable raises SelectedIndexChanged for the first table, so its columns are
-        ' loaded without any user action. With no user tables, nothing is selected and the column
-        ' lists stay empty.
+        ' loaded without any user action. With no user tables, nothing is selected, the column
+        ' lists stay empty and 下一步 is off.
         RetrieveTableList()
+        Me.butNext.Enabled = Me.cbxTable.Items.Count > 0
 
     End Sub
 

@@ -97,7 +97,7 @@ Partial Class frmText1
         '
         'OpenFileDialog1
         '
-        Me.OpenFileDialog1.DefaultExt = "mdb"
+        Me.OpenFileDialog1.DefaultExt = "txt"
         Me.OpenFileDialog1.Filter = "一般文字檔案 (*.txt)|*.txt|所有檔案 (*.*)|*.*"
         '
         'Label1

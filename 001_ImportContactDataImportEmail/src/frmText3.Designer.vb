@@ -295,8 +295,7 @@ Partial Class frmText3
         '
         'SqlConnection1
         '
-        Me.SqlConnection1.ConnectionString = "workstation id=devbox.example;packet size=4096;user id=sa;data source=""."";persist securi" & _
-            "ty info=False;initial catalog=""iF-CRM"""
+        Me.SqlConnection1.ConnectionString = System.Configuration.ConfigurationSettings.AppSettings.Item("ConnectSQLString")
         '
         'frmText3
         '

@@ -63,6 +63,12 @@ Public Class ExcelTests
             Assert.Equal({"請選擇 Email 欄位"}, driver.Messages)
             Assert.Equal("", info.PersonID)
         End Using
+        ' A sheet gone since the first page leaves nothing to map, and 下一步 does nothing.
+        info.List("SheetName") = "Missing"
+        Using driver As New ModalDriver(Nothing), page As frmExcel2 = ModalDriver.Show(Of frmExcel2)(info)
+            page.butNext.PerformClick()
+            Assert.Equal({"選擇的工作表不存在"}, driver.Messages)
+        End Using
     End Sub
 
     <Fact>

@@ -120,6 +120,13 @@ Public Class ImportTests
         Assert.Equal("共計完成匯入人員資料 :  1 筆資料", shown)
         Dim person As DataRow = CrmDatabase.Query("SELECT ChnName, Email, ICQ, MSN, Yahoo FROM QCF220 WHERE PersonID = 'S01'").Rows(0)
         Assert.Equal({"張三", "san@example.com", "icq1", "msn1", "y1"}, person.ItemArray.Select(Function(v) v.ToString()))
+
+        ' A database with no tables leaves nothing to map, and 下一步 does nothing.
+        Dim info As New SettingInfo
+        info.List("ConnectionString") = CrmDatabase.ConnectionString("NoTables")
+        Using page As frmSQLServer2 = ModalDriver.Show(Of frmSQLServer2)(info)
+            page.butNext.PerformClick()
+        End Using
     End Sub
 
     <Fact>
