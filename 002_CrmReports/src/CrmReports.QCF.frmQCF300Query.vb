@@ -56,7 +56,7 @@ Public Class frmQCF300Query
         Dim FormName As String = CStr(sender.name)
         Select Case FormName
             Case "cboBegPersonID"
-                frm.OriDataID = txBegID.Text
+                frm.OriDataID = txBegID.Text.Trim
                 If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
                     ' An empty selection leaves the box unchanged, even after OK.
                     If frm.DataID <> "" Then
@@ -81,6 +81,7 @@ Public Class frmQCF300Query
                     End If
                 End If
         End Select
+        frm.Dispose()
     End Sub
 
 #End Region

@@ -69,7 +69,7 @@ Partial Public Class PersonExperienceForm
     Protected Overrides Sub ShowMessageNoNullAllowed(ByVal ColumnID As String)
         Dim objErrorCatch As New QCRMDBDAL.ErrorCatch
         Dim vChineseFieldName As String = objErrorCatch.GetCHFieldName(ColumnID)
-        MyBase.ShowMessageNoNullAllowed(ColumnID)
+        MyBase.ShowMessageNoNullAllowed(vChineseFieldName)
     End Sub
 
     Protected Overrides Sub RunPrintReport()
@@ -80,6 +80,7 @@ Partial Public Class PersonExperienceForm
             frm.EndID = _CurrPersonID
         End If
         Dim dResult As DialogResult = frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Protected Overrides Sub RunControlEnabled()

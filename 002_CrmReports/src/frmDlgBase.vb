@@ -92,7 +92,7 @@ Partial Public Class frmDlgBase
         ' useful.
         Select Case SendName
             Case "cboBegPersonID"
-                SelectForm.OriDataID = txBegID.Text     '開始客戶
+                SelectForm.OriDataID = txBegID.Text.Trim     '開始客戶
                 If SelectForm.ShowDialog() = DialogResult.OK Then    '如果成功返回且數據不為空
                     ' An empty result leaves the existing text unchanged.
                     If SelectForm.DataID <> "" Then
@@ -156,6 +156,7 @@ Partial Public Class frmDlgBase
                     End If
                 End If
         End Select
+        SelectForm.Dispose()
     End Sub
     ''' <summary>
     ''' The dialog itself is handed to ReportForm; its properties return whatever the text boxes

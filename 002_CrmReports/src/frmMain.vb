@@ -32,15 +32,18 @@ Public Class frmMain
     Private Sub mnuQCF300_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim frm As New frmQCF300
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub mnuQCF223_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim dlg As New frmQCF223Dlg
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     Private Sub mnuQCF224_Click(ByVal sender As Object, ByVal e As EventArgs)
         Dim dlg As New frmQCF224Dlg
         dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 End Class

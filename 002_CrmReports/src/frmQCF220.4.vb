@@ -180,7 +180,7 @@ Partial Public Class frmQCF220
     Protected Overrides Sub ShowMessageNoNullAllowed(ByVal ColumnID As String)
         Dim objErrCatcher As New ErrorCatch
 
-        objErrCatcher.GetCHFieldName(ColumnID)
+        ColumnID = objErrCatcher.GetCHFieldName(ColumnID)
 
         MyBase.ShowMessageNoNullAllowed(ColumnID)
 
@@ -209,6 +209,7 @@ Partial Public Class frmQCF220
                 .LevelNo = dlg.LevelNo
             End With
         End If
+        dlg.Dispose()
         ' Reloads even when the query dialog is cancelled. In that case the criteria keep
         ' their previous values.
         RunLoadData()
@@ -222,6 +223,7 @@ Partial Public Class frmQCF220
         Dim dlg As New frmQCF220Dlg
 
         rst = dlg.ShowDialog()
+        dlg.Dispose()
     End Sub
 
     Protected Overrides Sub RunControlEnabled()
@@ -398,6 +400,8 @@ Partial Public Class frmQCF220
             b = New System.Drawing.Bitmap(w, h)
             g = Graphics.FromImage(b)
             g.DrawImage(oImage, x, y, w, h)
+            g.Dispose()
+            oImage.Dispose()
 
             picPhoto.Image = b
 
@@ -416,6 +420,7 @@ Partial Public Class frmQCF220
         End If
 
         objfm.ShowDialog()
+        objfm.Dispose()
 
         ' The grid is reloaded after the modal dialog closes so it shows what was changed
         ' there.
@@ -433,6 +438,7 @@ Partial Public Class frmQCF220
         End If
 
         objfm.ShowDialog()
+        objfm.Dispose()
 
         LoadQCF302()
 
@@ -450,6 +456,7 @@ Partial Public Class frmQCF220
         End If
 
         objfm.ShowDialog()
+        objfm.Dispose()
 
         LoadQCF221()
     End Sub
@@ -464,6 +471,7 @@ Partial Public Class frmQCF220
         End If
 
         objfm.ShowDialog()
+        objfm.Dispose()
 
         ' The card dialog is followed by a photo reload, not a grid reload.
         LoadQCF221()
@@ -480,6 +488,7 @@ Partial Public Class frmQCF220
         End If
 
         objfm.ShowDialog()
+        objfm.Dispose()
 
         LoadQCF303()
     End Sub
@@ -494,6 +503,7 @@ Partial Public Class frmQCF220
         End If
 
         objfm.ShowDialog()
+        objfm.Dispose()
 
         LoadQCF304()
 

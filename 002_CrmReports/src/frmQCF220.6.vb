@@ -460,9 +460,9 @@ Partial Public Class frmQCF220
     End Sub
 
     Private Sub ucTree_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ucTree.DoubleClick
-        ' Only person and relation nodes carry a DataKey, so double-clicking a category node does
-        ' nothing.
-        If Not ucTree.ActiveNode.DataKey Is Nothing Then
+        ' Only person and relation nodes carry a DataKey, so double-clicking a category node, or
+        ' the tree with no active node, does nothing.
+        If ucTree.ActiveNode IsNot Nothing AndAlso Not ucTree.ActiveNode.DataKey Is Nothing Then
             MoveTreeSelection(ucTree.ActiveNode.DataKey)
         End If
     End Sub
@@ -526,7 +526,7 @@ Partial Public Class frmQCF220
         Dim dv2 As DataView = ds.Copy.Tables(0).DefaultView
         Dim dv3 As DataView = ds.Copy.Tables(0).DefaultView
         Dim nodeX, nodeY, nodeZ, nodeP As UltraTreeNode
-        Dim CurrCode1 As String = ""
+        Dim CurrCode1 As String = "Nothing"
         Dim CurrCode2 As String = ""
         Dim CurrCodeZ As String = ""
         Dim CurrName1 As String = ""
@@ -549,7 +549,7 @@ Partial Public Class frmQCF220
             code1 = IIf(IsDBNull(ds.Tables(0).Rows(x)("CategoryNo1")), "", ds.Tables(0).Rows(x)("CategoryNo1"))
             If CurrCode1 <> code1 Then
                 CurrCode1 = code1
-                CurrName1 = ds.Tables(0).Rows(x)("CategoryName1")
+                CurrName1 = IIf(IsDBNull(ds.Tables(0).Rows(x)("CategoryName1")), "其他", ds.Tables(0).Rows(x)("CategoryName1"))
                 nodeX = New UltraTreeNode
                 nodeX.Key = CurrCode1
                 nodeX.Text = CurrCode1 & " " & CurrName1

@@ -110,7 +110,7 @@ Public Class frmQCF220Query
         ' nothing.
         Select Case CStr(sender.name)
             Case "cboBegPersonID"
-                frmSelectData.OriDataID = txBegID.Text
+                frmSelectData.OriDataID = txBegID.Text.Trim
                 ' On Cancel or an empty DataID, the text box keeps its value.
                 If frmSelectData.ShowDialog() = DialogResult.OK AndAlso frmSelectData.DataID <> "" Then
                     txBegID.Text = frmSelectData.DataID
@@ -161,6 +161,7 @@ Public Class frmQCF220Query
                 End If
         End Select
 
+        frmSelectData.Dispose()
     End Sub
 
 #End Region

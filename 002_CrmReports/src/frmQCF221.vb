@@ -84,6 +84,7 @@ Public Class frmQCF221
             ' ReDim takes the upper bound, so a 2048-byte file gives indices 0 to 2047.
             ReDim ByteBuffer(curFileSize - 1)
             curFile.Read(ByteBuffer, 0, CInt(curFileSize))
+            curFile.Close()
 
             Return ByteBuffer
         Else
@@ -176,6 +177,7 @@ Public Class frmQCF221
 
         g = Graphics.FromImage(newBmp)
         g.DrawImage(bmp, x, y, intWidth, intHeight)
+        g.Dispose()
 
         picPhoto.Image = newBmp
 

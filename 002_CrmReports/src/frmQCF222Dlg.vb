@@ -50,7 +50,7 @@ Public Class frmQCF222Dlg
         frmS.SetParentForm = Me
         Selwhat = sender.name
         If Selwhat = "cboBegPersonID" Then
-            frmS.OriDataID = txBegID.Text
+            frmS.OriDataID = txBegID.Text.Trim()
             If frmS.ShowDialog() = DialogResult.OK Then
                 ' An empty selection leaves the existing text unchanged.
                 If frmS.DataID <> "" Then
@@ -85,6 +85,7 @@ Public Class frmQCF222Dlg
                 End If
             End If
         End If
+        frmS.Dispose()
     End Sub
 #End Region
 

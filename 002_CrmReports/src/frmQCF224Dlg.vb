@@ -50,6 +50,7 @@ Partial Public Class frmQCF224Dlg
                     End If
                 End If
         End Select
+        MyForm.Dispose()
     End Sub
 
 End Class

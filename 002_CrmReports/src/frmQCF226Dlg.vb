@@ -59,7 +59,7 @@ Partial Public Class frmQCF226Dlg
         ' Matched by control name, so these strings must follow any rename.
         Select Case CStr(sender.name)
             Case "cboBegPersonID"
-                DropForm.OriDataID = txBegID.Text
+                DropForm.OriDataID = txBegID.Text.Trim
                 If DropForm.ShowDialog = DialogResult.OK Then
                     ' An empty selection leaves the text box as it was.
                     If DropForm.DataID <> "" Then
@@ -84,6 +84,7 @@ Partial Public Class frmQCF226Dlg
                     End If
                 End If
         End Select
+        DropForm.Dispose()
     End Sub
     Private Sub frmQCF222Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
         ' Show returns at once, so this dialog stays open beside the report.

@@ -96,6 +96,7 @@ Partial Public Class frmQCF227Dlg
             End If
         End If
 
+        SelectForm.Dispose()
     End Sub
 
     Private Sub frmQCF222Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click

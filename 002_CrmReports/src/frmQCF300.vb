@@ -188,6 +188,7 @@ Public Class frmQCF300
                     objQCF300.EndID = dlg.EndID
                     objQCF300.PersonName = dlg.PersonName
                 End If
+                dlg.Dispose()
                 LoadPicture()
             Case "Refresh"
                 LoadPicture()
@@ -266,11 +267,10 @@ Public Class frmQCF300
         If picBack.Image IsNot Nothing Then butLook1.Enabled = True
     End Sub
     ''' <summary>
-    ''' LoadPicture runs first, and ByteNull is only filled afterwards from PictureBox1's image.
+    ''' ByteNull is filled from PictureBox1's image before LoadPicture, which may already start a
+    ''' new card.
     ''' </summary>
     Private Sub frmQCF300_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        LoadPicture()
-
         Dim bmp As Image = PictureBox1.Image
         Dim ms As New System.IO.MemoryStream
         Dim intQuality As Integer = 1
@@ -279,6 +279,7 @@ Public Class frmQCF300
         ' actually written.
         ByteNull = ms.GetBuffer
         ms.Close()
+        LoadPicture()
     End Sub
 
     Private Sub butLook_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles butLook.Click
@@ -290,6 +291,8 @@ Public Class frmQCF300
             Dim dlg As New frmQCF301
             dlg.LoadPic(bmp)
             dlg.ShowDialog()
+            dlg.Dispose()
+            bmp.Dispose()
         End If
     End Sub
 
@@ -302,6 +305,8 @@ Public Class frmQCF300
             Dim dlg As New frmQCF301
             dlg.LoadPic(bmp)
             dlg.ShowDialog()
+            dlg.Dispose()
+            bmp.Dispose()
         End If
     End Sub
 
@@ -426,6 +431,7 @@ Public Class frmQCF300
         g.DrawImage(bmpFront, intDx, intDy, _
                     CInt(intDestWidth), _
                     CInt(intDestHeight))
+        g.Dispose()
 
         picFront.Image = modifyBmp
 
@@ -451,6 +457,7 @@ Public Class frmQCF300
         g.DrawImage(bmpBack, intDx, intDy, _
                     CInt(intDestWidth), _
                     CInt(intDestHeight))
+        g.Dispose()
 
         picBack.Image = modifyBmp
 
@@ -479,6 +486,7 @@ Public Class frmQCF300
                 fs.Read(ByteBufferFront, 0, FileSize)
                 ReadFile = ByteBufferFront
             End If
+            fs.Close()
         End If
     End Function
 

@@ -89,7 +89,7 @@ Partial Public Class frmQCF302
 
     Protected Overrides Sub ShowMessageNoNullAllowed(ByVal ColumnID As String)
         Dim err As QCRMDBDAL.ErrorCatch = New ErrorCatch()
-        err.GetCHFieldName(ColumnID)
+        ColumnID = err.GetCHFieldName(ColumnID)
         MyBase.ShowMessageNoNullAllowed(ColumnID)
     End Sub
 
@@ -109,6 +109,7 @@ Partial Public Class frmQCF302
             dialog.EndID = _CurrPersonID
         End If
         dr = dialog.ShowDialog()
+        dialog.Dispose()
 
     End Sub
 

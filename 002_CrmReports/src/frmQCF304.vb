@@ -108,7 +108,7 @@ Partial Public Class frmQCF304
     Protected Overrides Sub ShowMessageNoNullAllowed(ByVal ColumnID As String)
         Dim objErr As New ErrorCatch
         '未增加資料顯示此訊息
-        objErr.GetCHFieldName(ColumnID)
+        ColumnID = objErr.GetCHFieldName(ColumnID)
         MyBase.ShowMessageNoNullAllowed(ColumnID)
 
     End Sub
@@ -123,6 +123,7 @@ Partial Public Class frmQCF304
             form222Dlg.EndID = _CurrPersonID
         End If
         result = form222Dlg.ShowDialog()
+        form222Dlg.Dispose()
     End Sub
 
     '功能鎖定設定

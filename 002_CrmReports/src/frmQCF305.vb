@@ -98,7 +98,7 @@ Public Class frmQCF305
 
         objDatatable = Nothing
 
-        ' Validating uses this manager's Position to read the row's stored EduNo.
+        ' Validating reads the stored EduNo of this manager's current row.
         Me.bmMaster = Me.BindingContext(Me.dsQCF305, "QCF305")
 
         '載入[資料是否存在]資訊
@@ -118,7 +118,7 @@ Public Class frmQCF305
         Dim objErr As New QCRMDBDAL.ErrorCatch
         Dim strColumnCHName As String
         strColumnCHName = objErr.GetCHFieldName(ColumnID)
-        MyBase.ShowMessageNoNullAllowed(ColumnID)
+        MyBase.ShowMessageNoNullAllowed(strColumnCHName)
 
     End Sub
 
@@ -151,6 +151,7 @@ Public Class frmQCF305
         End If
 
         DialogResult = frmQCF227Dlg.ShowDialog()
+        frmQCF227Dlg.Dispose()
 
     End Sub
 
@@ -293,7 +294,7 @@ Public Class frmQCF305
         objTextBox = sender
 
         '目前資料指標的位置
-        intRow = Me.bmMaster.Position
+        intRow = Me.dsQCF305.Tables("QCF305").Rows.IndexOf(CType(Me.bmMaster.Current, DataRowView).Row)
 
         strNewData = ""
         strOldData = ""
@@ -346,7 +347,7 @@ Public Class frmQCF305
             End If
         Else
             '顯示該編號的學歷名稱
-            Me.lblEduName.Text = ""
+            Me.lblEduName.Text = Me.objGetData.GetDataValue(Trim(strNewData), "EduName", "EduNo")
         End If
 
     End Sub

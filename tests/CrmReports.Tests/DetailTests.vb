@@ -200,6 +200,17 @@ Public Class DetailTests
                     Assert.False(Validate(q, "txEduNo_Validating", q.txEduNo, "m"))
                     Assert.Equal({"M", "碩士"}, {q.txEduNo.Text, q.lblEduName.Text})
                     q.RunAction("Save")
+                    ' Sorted by code, as a click on the grid's header sorts it, M's row comes first;
+                    ' changing its code to U shows U's name.
+                    Dim view As DataView = CType(CType(q.BindingContext(q.DataGrid1.DataSource, q.DataGrid1.DataMember), CurrencyManager).List, DataView)
+                    view.Sort = "EduNo"
+                    q.RunAction("First")
+                    q.RunAction("Edit")
+                    Assert.False(Validate(q, "txEduNo_Validating", q.txEduNo, "U"))
+                    Assert.Equal("大學", q.lblEduName.Text)
+                    q.RunAction("Cancel")
+                    view.Sort = ""
+                    q.RunAction("Last")
                     q.RunAction("Previous")
                     q.RunAction("Delete")
                     q.RunAction("Print")

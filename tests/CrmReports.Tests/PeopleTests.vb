@@ -164,6 +164,8 @@ Public Class PeopleTests
     Public Sub Browse_ByToolbarNameTreeAndTheIdHandedOverByTheMainForm()
         Using crm As New CrmDriver, box As New ModalDriver
             Dim f As frmQCF220 = crm.Form
+            ' With no one yet the tree has no active node, and a double-click on it does nothing.
+            CrmDriver.Raise(f, "ucTree_DoubleClick", f.ucTree, EventArgs.Empty)
             AddPerson(f, "王小明")
             AddPerson(f, "李大華", "01", "B")
             AddPerson(f, "陳三", "01", "B", "A1")
@@ -180,9 +182,12 @@ Public Class PeopleTests
             CrmDriver.Raise(f, "ucTree_AfterSelect", f.ucTree, New Infragistics.Win.UltraWinTree.SelectEventArgs)
             Assert.Equal("王小明", f.txChnName.Text)
 
+            ' A person the wizard imported has no category: the tree lists him under 其他.
+            crm.Query("INSERT INTO QCF220 (PersonID, ChnName) VALUES ('E01', N'林一')")
             crm.Main.PersonID = "0003"
             crm.OpenPeople()
             Assert.Equal("陳三", crm.Form.txChnName.Text)
+            Assert.Equal({" 其他", "林一"}, {crm.Form.ucTree.Nodes(0).Text, crm.Form.ucTree.Nodes(0).Nodes(0).Nodes(0).Text})
             crm.Main.PersonID = "0002"
             f.Activate()
             Assert.Equal({"李大華", "B..0002", ""}, {f.txChnName.Text, f.ucTree.ActiveNode.Key, crm.Main.PersonID})

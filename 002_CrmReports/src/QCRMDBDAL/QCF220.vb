@@ -119,7 +119,7 @@ Namespace Global.QCRMDBDAL
         ''' </summary>
         Public Function GetAuthorization() As DataSet
             Dim ds As New DataSet
-            DBAccess.Fill(ds, "QCF220", "SELECT NULLIF(q.CategoryNo1, '') AS CategoryNo1, ISNULL(c1.CategoryName1, '') AS CategoryName1, NULLIF(q.CategoryNo2, '') AS CategoryNo2, c2.CategoryName2," & _
+            DBAccess.Fill(ds, "QCF220", "SELECT NULLIF(q.CategoryNo1, '') AS CategoryNo1, c1.CategoryName1, NULLIF(q.CategoryNo2, '') AS CategoryNo2, c2.CategoryName2," & _
                 " q.PersonID, ISNULL(q.ChnName, '') AS ChnName, ISNULL(q.FM, 0) AS FM, r.PID, ISNULL(p.ChnName, '') AS RelChnName," & _
                 " ISNULL(n.RelationName, '') AS RelationName, ISNULL(p.FM, 0) AS RelFM FROM QCF220 q" & _
                 " LEFT JOIN QCF110 c1 ON c1.CategoryNo1 = q.CategoryNo1 LEFT JOIN QCF120 c2 ON c2.CategoryNo2 = q.CategoryNo2" & _
