@@ -14,11 +14,11 @@ Public Class frmExcel1
     ''' </summary>
     Dim connectionString As String '存放到 SetInfo.List("ConnectionString")
 
-    Private Sub frmSQLServer1_ClickPriorButton(ByVal sender As Object) Handles Me.ClickPriorButton
+    Private Sub frmExcel1_ClickPriorButton(ByVal sender As Object) Handles Me.ClickPriorButton
         Me.ActionForm = GetType(frmChooseSource)
     End Sub
 
-    Private Sub frmSQLServer1_ClickNextButton(ByVal sender As Object) Handles Me.ClickNextButton
+    Private Sub frmExcel1_ClickNextButton(ByVal sender As Object) Handles Me.ClickNextButton
         ' TestConnection rebuilds connectionString from the text boxes, so it must run before the
         ' value is stored below.
         If Me.TestConnection Then
@@ -45,7 +45,7 @@ Public Class frmExcel1
         End If
     End Sub
 
-    Private Sub frmSQLServer1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmExcel1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '如果設定過了 '重新設定之前的值
         If Not SetInfo.List.Contains("ConnectionString") Then Return
 

@@ -27,7 +27,7 @@ Public Class frmExcel2
     ''' <summary>
     ''' Going back never validates or writes SetInfo, so mappings chosen here are not stored.
     ''' </summary>
-    Private Sub frmSQLServer1_ClickPriorButton(ByVal sender As Object) Handles Me.ClickPriorButton
+    Private Sub frmExcel2_ClickPriorButton(ByVal sender As Object) Handles Me.ClickPriorButton
         ActionForm = GetType(frmExcel1)
     End Sub
 
@@ -35,7 +35,7 @@ Public Class frmExcel2
     ''' DialogResult.None keeps the form open after a failed check. Only a passing check moves on to
     ''' frmExcel3.
     ''' </summary>
-    Private Sub frmSQLServer1_ClickNextButton(ByVal sender As Object) Handles Me.ClickNextButton
+    Private Sub frmExcel2_ClickNextButton(ByVal sender As Object) Handles Me.ClickNextButton
         If BeforeNextCheck() Then
             DialogResult = DialogResult.Yes
             ActionForm = GetType(frmExcel3)
@@ -222,7 +222,7 @@ Public Class frmExcel2
         End If
     End Function
 
-    Private Sub frmSQLServer2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmExcel2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PictureBox1.Visible = False
         ' 560 + 56 gives a width of 616, enough for the 576-wide tab control and grid placed at x
         ' = 16.

@@ -18,7 +18,7 @@ Public Class frmExcel3
     ''' Setting DialogResult on a modally shown form closes it, so the finish button ends the wizard
     ''' with OK.
     ''' </summary>
-    Private Sub frmSQLServer1_ClickNextButton(ByVal sender As Object) Handles MyBase.ClickNextButton
+    Private Sub frmExcel3_ClickNextButton(ByVal sender As Object) Handles MyBase.ClickNextButton
         Me.DialogResult = DialogResult.OK
     End Sub
 
@@ -26,7 +26,7 @@ Public Class frmExcel3
     ''' Back and stop are disabled because this page runs the import itself. The timer defers that
     ''' import until the page has been shown.
     ''' </summary>
-    Private Sub frmSQLServer3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmExcel3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.butNext.Text = "完成"
         Me.butPrior.Enabled = False
         Me.butStop.Enabled = False

@@ -23,12 +23,12 @@ Public Class frmSQLServer2
 #Region "Form Handler"
 
 
-    Private Sub frmSQLServer1_ClickPriorButton(ByVal sender As Object) Handles MyBase.ClickPriorButton
+    Private Sub frmSQLServer2_ClickPriorButton(ByVal sender As Object) Handles MyBase.ClickPriorButton
         ' Setting ActionForm to the previous step's type is how the wizard moves back.
         Me.ActionForm = GetType(frmSQLServer1)
     End Sub
 
-    Private Sub frmSQLServer1_ClickNextButton(ByVal sender As Object) Handles MyBase.ClickNextButton
+    Private Sub frmSQLServer2_ClickNextButton(ByVal sender As Object) Handles MyBase.ClickNextButton
         Dim Drv As DataRowView
 
         ' Every mapping combo needs a selection. A DropDownList bound to rows selects the first

@@ -28,7 +28,7 @@ Public Class frmSQLServer3
     ''' <summary>
     ''' On this page the Next button reads "完成" and closes the wizard with OK.
     ''' </summary>
-    Private Sub frmSQLServer1_ClickNextButton(ByVal sender As Object) Handles Me.ClickNextButton
+    Private Sub frmSQLServer3_ClickNextButton(ByVal sender As Object) Handles Me.ClickNextButton
         Me.DialogResult = DialogResult.OK
     End Sub
 

@@ -10,7 +10,7 @@ Public Class frmText1
         InitializeComponent()
     End Sub
 
-    Private Sub frmSQLServer1_ClickPriorButton(ByVal sender As Object) Handles MyBase.ClickPriorButton
+    Private Sub frmText1_ClickPriorButton(ByVal sender As Object) Handles MyBase.ClickPriorButton
         ActionForm = GetType(frmChooseSource)
     End Sub
 
@@ -18,7 +18,7 @@ Public Class frmText1
     ''' Yes lets the wizard move on to frmText2; None keeps this form open so the user can
     ''' correct the input.
     ''' </summary>
-    Private Sub frmSQLServer1_ClickNextButton(ByVal sender As Object) Handles MyBase.ClickNextButton
+    Private Sub frmText1_ClickNextButton(ByVal sender As Object) Handles MyBase.ClickNextButton
         If BeforeNext() Then
             ActionForm = GetType(frmText2)
             Me.DialogResult = DialogResult.Yes
@@ -27,7 +27,7 @@ Public Class frmText1
         End If
     End Sub
 
-    Private Sub frmSQLServer1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmText1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Nothing saved yet means a first visit, so the designer defaults stay, with Tab
         ' selected.

@@ -19,11 +19,11 @@ Public Class frmText2
         InitializeComponent()
     End Sub
 
-    Private Sub frmSQLServer1_ClickPriorButton(ByVal sender As Object) Handles MyBase.ClickPriorButton
+    Private Sub frmText2_ClickPriorButton(ByVal sender As Object) Handles MyBase.ClickPriorButton
         ActionForm = GetType(frmText1)
     End Sub
 
-    Private Sub frmSQLServer1_ClickNextButton(ByVal sender As Object) Handles MyBase.ClickNextButton
+    Private Sub frmText2_ClickNextButton(ByVal sender As Object) Handles MyBase.ClickNextButton
         ' The next step is set only when the mapping is valid and has been stored.
         If BeforeNextCheck() Then
             Me.DialogResult = Windows.Forms.DialogResult.Yes
@@ -207,7 +207,7 @@ Public Class frmText2
         Return True
     End Function
 
-    Private Sub frmSQLServer2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmText2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PictureBox1.Visible = False
         Me.Size = New Size(624, 392)
 

@@ -4,11 +4,11 @@ Public Class frmText3
 
 
 
-    Private Sub frmSQLServer1_ClickNextButton(ByVal sender As Object) Handles Me.ClickNextButton
+    Private Sub frmText3_ClickNextButton(ByVal sender As Object) Handles Me.ClickNextButton
         Me.DialogResult = DialogResult.OK
     End Sub
 
-    Private Sub frmSQLServer3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmText3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.butNext.Text = "完成"
         ' Back and stop are disabled because this step only runs the import. The next button,
         ' relabelled here, just closes the wizard with OK.
