@@ -263,36 +263,36 @@ Public Class frmExcel2
 
         ' Each combo gets its own list. Combos bound to one shared list object would share a
         ' single CurrencyManager, so picking a column in one would change them all.
-        Dim arrLists1 As New ArrayList
-        Dim arrLists11 As New ArrayList
-        Dim arrLists21 As New ArrayList
-        Dim arrLists31 As New ArrayList
-        Dim arrLists41 As New ArrayList
-        Dim arrLists51 As New ArrayList
-        Dim arrLists61 As New ArrayList
-        Dim arrLists71 As New ArrayList
-        Dim arrLists81 As New ArrayList
+        Dim ChnNameArr As New ArrayList
+        Dim EngNameArr As New ArrayList
+        Dim NickNameArr As New ArrayList
+        Dim MobileArr As New ArrayList
+        Dim CompanyNameArr As New ArrayList
+        Dim UnifyNoArr As New ArrayList
+        Dim URLArr As New ArrayList
+        Dim CompanyEmailArr As New ArrayList
+        Dim DepartmentArr As New ArrayList
 
-        Dim arrLists2 As New ArrayList
-        Dim arrLists3 As New ArrayList
-        Dim arrLists4 As New ArrayList
-        Dim arrLists5 As New ArrayList
-        Dim arrLists6 As New ArrayList
-        Dim arrLists7 As New ArrayList
-        Dim arrLists8 As New ArrayList
-        Dim arrLists9 As New ArrayList
+        Dim BossNameArr As New ArrayList
+        Dim ChnTitleArr As New ArrayList
+        Dim EngTitleArr As New ArrayList
+        Dim Post1Arr As New ArrayList
+        Dim ConnAddressArr As New ArrayList
+        Dim Post2Arr As New ArrayList
+        Dim HomeAddressArr As New ArrayList
+        Dim Post3Arr As New ArrayList
 
-        Dim arrLists12 As New ArrayList
-        Dim arrLists13 As New ArrayList
-        Dim arrLists14 As New ArrayList
-        Dim arrLists15 As New ArrayList
-        Dim arrLists16 As New ArrayList
-        Dim arrLists17 As New ArrayList
-        Dim arrLists18 As New ArrayList
-        Dim arrLists19 As New ArrayList
-        Dim arrLists22 As New ArrayList
-        Dim arrLists23 As New ArrayList
-        Dim arrLists29 As New ArrayList
+        Dim CompanyAddressArr As New ArrayList
+        Dim DayTelArr As New ArrayList
+        Dim NightTelArr As New ArrayList
+        Dim CompanyTelArr As New ArrayList
+        Dim FaxArr As New ArrayList
+        Dim IMArr As New ArrayList
+        Dim EmailArr As New ArrayList
+        Dim ICQArr As New ArrayList
+        Dim MSNArr As New ArrayList
+        Dim YahooArr As New ArrayList
+        Dim PersonIDArr As New ArrayList
 
         ' Holds the sheet's own header names, one per column.
         Dim RowValues(objDataSet.Tables(0).Columns.Count - 1) As String
@@ -302,37 +302,37 @@ Public Class frmExcel2
         Dim ColumnName As String
 
         ' Item 0 is the "not mapped" choice, and it stays selected by default after binding.
-        arrLists1.Add(("第 0 欄"))
-        arrLists11.Add(("第 0 欄"))
-        arrLists21.Add(("第 0 欄"))
-        arrLists31.Add(("第 0 欄"))
-        arrLists41.Add(("第 0 欄"))
-        arrLists51.Add(("第 0 欄"))
-        arrLists61.Add(("第 0 欄"))
-        arrLists71.Add(("第 0 欄"))
-        arrLists81.Add(("第 0 欄"))
+        ChnNameArr.Add(("第 0 欄"))
+        EngNameArr.Add(("第 0 欄"))
+        NickNameArr.Add(("第 0 欄"))
+        MobileArr.Add(("第 0 欄"))
+        CompanyNameArr.Add(("第 0 欄"))
+        UnifyNoArr.Add(("第 0 欄"))
+        URLArr.Add(("第 0 欄"))
+        CompanyEmailArr.Add(("第 0 欄"))
+        DepartmentArr.Add(("第 0 欄"))
 
-        arrLists2.Add(("第 0 欄"))
-        arrLists3.Add(("第 0 欄"))
-        arrLists4.Add(("第 0 欄"))
-        arrLists5.Add(("第 0 欄"))
-        arrLists6.Add(("第 0 欄"))
-        arrLists7.Add(("第 0 欄"))
-        arrLists8.Add(("第 0 欄"))
-        arrLists9.Add(("第 0 欄"))
+        BossNameArr.Add(("第 0 欄"))
+        ChnTitleArr.Add(("第 0 欄"))
+        EngTitleArr.Add(("第 0 欄"))
+        Post1Arr.Add(("第 0 欄"))
+        ConnAddressArr.Add(("第 0 欄"))
+        Post2Arr.Add(("第 0 欄"))
+        HomeAddressArr.Add(("第 0 欄"))
+        Post3Arr.Add(("第 0 欄"))
 
-        arrLists12.Add(("第 0 欄"))
-        arrLists13.Add(("第 0 欄"))
-        arrLists14.Add(("第 0 欄"))
-        arrLists15.Add(("第 0 欄"))
-        arrLists16.Add(("第 0 欄"))
-        arrLists17.Add(("第 0 欄"))
-        arrLists18.Add(("第 0 欄"))
-        arrLists19.Add(("第 0 欄"))
+        CompanyAddressArr.Add(("第 0 欄"))
+        DayTelArr.Add(("第 0 欄"))
+        NightTelArr.Add(("第 0 欄"))
+        CompanyTelArr.Add(("第 0 欄"))
+        FaxArr.Add(("第 0 欄"))
+        IMArr.Add(("第 0 欄"))
+        EmailArr.Add(("第 0 欄"))
+        ICQArr.Add(("第 0 欄"))
 
-        arrLists22.Add(("第 0 欄"))
-        arrLists23.Add(("第 0 欄"))
-        arrLists29.Add(("第 0 欄"))
+        MSNArr.Add(("第 0 欄"))
+        YahooArr.Add(("第 0 欄"))
+        PersonIDArr.Add(("第 0 欄"))
 
         For iCount = 0 To objDataSet.Tables(0).Columns.Count - 1
             ' Positions are 1-based, so the first sheet column is "第 1 欄". This leaves 0 free to
@@ -344,36 +344,36 @@ Public Class frmExcel2
             ' choice to what they see.
             oTable.Columns.Add(ColumnName)
 
-            arrLists1.Add(ColumnName)
-            arrLists11.Add(ColumnName)
-            arrLists21.Add(ColumnName)
-            arrLists31.Add(ColumnName)
-            arrLists41.Add(ColumnName)
-            arrLists51.Add(ColumnName)
-            arrLists61.Add(ColumnName)
-            arrLists71.Add(ColumnName)
-            arrLists81.Add(ColumnName)
-            arrLists2.Add(ColumnName)
-            arrLists3.Add(ColumnName)
-            arrLists4.Add(ColumnName)
-            arrLists5.Add(ColumnName)
-            arrLists6.Add(ColumnName)
-            arrLists7.Add(ColumnName)
-            arrLists8.Add(ColumnName)
-            arrLists9.Add(ColumnName)
+            ChnNameArr.Add(ColumnName)
+            EngNameArr.Add(ColumnName)
+            NickNameArr.Add(ColumnName)
+            MobileArr.Add(ColumnName)
+            CompanyNameArr.Add(ColumnName)
+            UnifyNoArr.Add(ColumnName)
+            URLArr.Add(ColumnName)
+            CompanyEmailArr.Add(ColumnName)
+            DepartmentArr.Add(ColumnName)
+            BossNameArr.Add(ColumnName)
+            ChnTitleArr.Add(ColumnName)
+            EngTitleArr.Add(ColumnName)
+            Post1Arr.Add(ColumnName)
+            ConnAddressArr.Add(ColumnName)
+            Post2Arr.Add(ColumnName)
+            HomeAddressArr.Add(ColumnName)
+            Post3Arr.Add(ColumnName)
 
-            arrLists12.Add(ColumnName)
-            arrLists13.Add(ColumnName)
-            arrLists14.Add(ColumnName)
-            arrLists15.Add(ColumnName)
-            arrLists16.Add(ColumnName)
-            arrLists17.Add(ColumnName)
-            arrLists18.Add(ColumnName)
-            arrLists19.Add(ColumnName)
+            CompanyAddressArr.Add(ColumnName)
+            DayTelArr.Add(ColumnName)
+            NightTelArr.Add(ColumnName)
+            CompanyTelArr.Add(ColumnName)
+            FaxArr.Add(ColumnName)
+            IMArr.Add(ColumnName)
+            EmailArr.Add(ColumnName)
+            ICQArr.Add(ColumnName)
 
-            arrLists22.Add(ColumnName)
-            arrLists23.Add(ColumnName)
-            arrLists29.Add(ColumnName)
+            MSNArr.Add(ColumnName)
+            YahooArr.Add(ColumnName)
+            PersonIDArr.Add(ColumnName)
 
         Next
 
@@ -391,34 +391,34 @@ Public Class frmExcel2
         Next
 
         ' Binding order only matters for the grid, which is bound last once the table is complete.
-        cboChnName.DataSource = arrLists1
-        cboEngName.DataSource = arrLists11
-        cboNickName.DataSource = arrLists21
-        cboMobile.DataSource = arrLists31
-        cboCompanyName.DataSource = arrLists41
-        cboUnifyNo.DataSource = arrLists51
-        cboURL.DataSource = arrLists61
-        cboCompanyEmail.DataSource = arrLists71
-        cboDepartment.DataSource = arrLists81
-        cboBossName.DataSource = arrLists2
-        cboChnTitle.DataSource = arrLists3
-        cboEngTitle.DataSource = arrLists4
-        cboPost1.DataSource = arrLists5
-        cboConnAddress.DataSource = arrLists6
-        cboPost2.DataSource = arrLists7
-        cboHomeAddress.DataSource = arrLists8
-        cboPost3.DataSource = arrLists9
-        cboCompanyAddress.DataSource = arrLists12
-        cboDayTel.DataSource = arrLists13
-        cboNightTel.DataSource = arrLists14
-        cboCompanyTel.DataSource = arrLists15
-        cboFax.DataSource = arrLists16
-        cboIM.DataSource = arrLists17
-        cboEmail.DataSource = arrLists18
-        cboICQ.DataSource = arrLists19
-        cboMSN.DataSource = arrLists22
-        cboYahoo.DataSource = arrLists23
-        cboPersonID.DataSource = arrLists29
+        cboChnName.DataSource = ChnNameArr
+        cboEngName.DataSource = EngNameArr
+        cboNickName.DataSource = NickNameArr
+        cboMobile.DataSource = MobileArr
+        cboCompanyName.DataSource = CompanyNameArr
+        cboUnifyNo.DataSource = UnifyNoArr
+        cboURL.DataSource = URLArr
+        cboCompanyEmail.DataSource = CompanyEmailArr
+        cboDepartment.DataSource = DepartmentArr
+        cboBossName.DataSource = BossNameArr
+        cboChnTitle.DataSource = ChnTitleArr
+        cboEngTitle.DataSource = EngTitleArr
+        cboPost1.DataSource = Post1Arr
+        cboConnAddress.DataSource = ConnAddressArr
+        cboPost2.DataSource = Post2Arr
+        cboHomeAddress.DataSource = HomeAddressArr
+        cboPost3.DataSource = Post3Arr
+        cboCompanyAddress.DataSource = CompanyAddressArr
+        cboDayTel.DataSource = DayTelArr
+        cboNightTel.DataSource = NightTelArr
+        cboCompanyTel.DataSource = CompanyTelArr
+        cboFax.DataSource = FaxArr
+        cboIM.DataSource = IMArr
+        cboEmail.DataSource = EmailArr
+        cboICQ.DataSource = ICQArr
+        cboMSN.DataSource = MSNArr
+        cboYahoo.DataSource = YahooArr
+        cboPersonID.DataSource = PersonIDArr
         DataGrid1.DataSource = oTable
     End Sub
 

@@ -164,7 +164,7 @@ Public Class frmSQLServer2
         Dim objCon As SqlClient.SqlConnection
         Dim daAdapter As SqlClient.SqlDataAdapter
         Dim strSQLName As String
-        Dim dsSysobjectsName As DataSet
+        Dim dsChnNameColumns As DataSet
 
         objCon = New SqlClient.SqlConnection(Me.connectionString)
 
@@ -179,152 +179,152 @@ Public Class frmSQLServer2
         ' The id arrives as a string, and SQL Server converts it when comparing it with the
         ' integer sysobjects.id.
         daAdapter.SelectCommand.Parameters.AddWithValue("@TableID", TableID)
-        dsSysobjectsName = New DataSet()
-        daAdapter.Fill(dsSysobjectsName, "syscolumns")
+        dsChnNameColumns = New DataSet()
+        daAdapter.Fill(dsChnNameColumns, "syscolumns")
         ' Each combo gets its own DataSet filled by the same query. Combos bound to one shared
         ' DataTable would share a single currency position, so picking a column in one box would
         ' move every other box to the same column. 28 combos means 28 DataSets and 28 round trips
         ' for one table.
-        Dim dsSysobjectsName1 As DataSet = New DataSet()
-        daAdapter.Fill(dsSysobjectsName1, "syscolumns")
-        Dim dsSysobjectsName13 As DataSet = New DataSet()
-        daAdapter.Fill(dsSysobjectsName13, "syscolumns")
-        Dim DsSysobjectsName14 As DataSet = New DataSet()
-        daAdapter.Fill(DsSysobjectsName14, "syscolumns")
-        Dim DsSysobjectsName15 As DataSet = New DataSet()
-        daAdapter.Fill(DsSysobjectsName15, "syscolumns")
-        Dim dsSysobjectsName16 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName16, "syscolumns")
-        Dim dsSysobjectsName17 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName17, "syscolumns")
-        Dim DsSysobjectsName18 As DataSet = New DataSet
-        daAdapter.Fill(DsSysobjectsName18, "syscolumns")
-        Dim dsSysobjectsName19 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName19, "syscolumns")
-        Dim dsSysobjectsName2 As DataSet = New DataSet()
-        daAdapter.Fill(dsSysobjectsName2, "syscolumns")
-        Dim dsSysobjectsName3 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName3, "syscolumns")
-        Dim dsSysobjectsName4 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName4, "syscolumns")
-        Dim dsSysobjectsName5 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName5, "syscolumns")
-        Dim dsSysobjectsName6 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName6, "syscolumns")
-        Dim dsSysobjectsName7 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName7, "syscolumns")
-        Dim dsSysobjectsName8 As DataSet = New DataSet()
-        daAdapter.Fill(dsSysobjectsName8, "syscolumns")
-        Dim dsSysobjectsName9 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName9, "syscolumns")
-        Dim dsSysobjectsName10 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName10, "syscolumns")
-        Dim dsSysobjectsName11 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName11, "syscolumns")
-        Dim dsSysobjectsName12 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName12, "syscolumns")
-        Dim dsSysobjectsName21 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName21, "syscolumns")
-        Dim dsSysobjectsName22 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName22, "syscolumns")
-        Dim dsSysobjectsName23 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName23, "syscolumns")
-        Dim dsSysobjectsName24 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName24, "syscolumns")
-        Dim dsSysobjectsName25 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName25, "syscolumns")
-        Dim dsSysobjectsName26 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName26, "syscolumns")
-        Dim dsSysobjectsName27 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName27, "syscolumns")
-        Dim dsSysobjectsName20 As DataSet = New DataSet
-        daAdapter.Fill(dsSysobjectsName20, "syscolumns")
+        Dim dsEngNameColumns As DataSet = New DataSet()
+        daAdapter.Fill(dsEngNameColumns, "syscolumns")
+        Dim dsEmailColumns As DataSet = New DataSet()
+        daAdapter.Fill(dsEmailColumns, "syscolumns")
+        Dim dsNickNameColumns As DataSet = New DataSet()
+        daAdapter.Fill(dsNickNameColumns, "syscolumns")
+        Dim dsUnifyNoColumns As DataSet = New DataSet()
+        daAdapter.Fill(dsUnifyNoColumns, "syscolumns")
+        Dim dsURLColumns As DataSet = New DataSet
+        daAdapter.Fill(dsURLColumns, "syscolumns")
+        Dim dsCompanyEmailColumns As DataSet = New DataSet
+        daAdapter.Fill(dsCompanyEmailColumns, "syscolumns")
+        Dim dsBossNameColumns As DataSet = New DataSet
+        daAdapter.Fill(dsBossNameColumns, "syscolumns")
+        Dim dsChnTitleColumns As DataSet = New DataSet
+        daAdapter.Fill(dsChnTitleColumns, "syscolumns")
+        Dim dsEngTitleColumns As DataSet = New DataSet()
+        daAdapter.Fill(dsEngTitleColumns, "syscolumns")
+        Dim dsPost1Columns As DataSet = New DataSet
+        daAdapter.Fill(dsPost1Columns, "syscolumns")
+        Dim dsMobileColumns As DataSet = New DataSet
+        daAdapter.Fill(dsMobileColumns, "syscolumns")
+        Dim dsCompanyNameColumns As DataSet = New DataSet
+        daAdapter.Fill(dsCompanyNameColumns, "syscolumns")
+        Dim dsConnAddressColumns As DataSet = New DataSet
+        daAdapter.Fill(dsConnAddressColumns, "syscolumns")
+        Dim dsPost2Columns As DataSet = New DataSet
+        daAdapter.Fill(dsPost2Columns, "syscolumns")
+        Dim dsHomeAddressColumns As DataSet = New DataSet()
+        daAdapter.Fill(dsHomeAddressColumns, "syscolumns")
+        Dim dsPost3Columns As DataSet = New DataSet
+        daAdapter.Fill(dsPost3Columns, "syscolumns")
+        Dim dsCompanyAddressColumns As DataSet = New DataSet
+        daAdapter.Fill(dsCompanyAddressColumns, "syscolumns")
+        Dim dsDepartmentColumns As DataSet = New DataSet
+        daAdapter.Fill(dsDepartmentColumns, "syscolumns")
+        Dim dsDayTelColumns As DataSet = New DataSet
+        daAdapter.Fill(dsDayTelColumns, "syscolumns")
+        Dim dsCompanyTelColumns As DataSet = New DataSet
+        daAdapter.Fill(dsCompanyTelColumns, "syscolumns")
+        Dim dsNightTelColumns As DataSet = New DataSet
+        daAdapter.Fill(dsNightTelColumns, "syscolumns")
+        Dim dsFaxColumns As DataSet = New DataSet
+        daAdapter.Fill(dsFaxColumns, "syscolumns")
+        Dim dsIMColumns As DataSet = New DataSet
+        daAdapter.Fill(dsIMColumns, "syscolumns")
+        Dim dsICQColumns As DataSet = New DataSet
+        daAdapter.Fill(dsICQColumns, "syscolumns")
+        Dim dsMSNColumns As DataSet = New DataSet
+        daAdapter.Fill(dsMSNColumns, "syscolumns")
+        Dim dsYahooColumns As DataSet = New DataSet
+        daAdapter.Fill(dsYahooColumns, "syscolumns")
+        Dim dsPersonIDColumns As DataSet = New DataSet
+        daAdapter.Fill(dsPersonIDColumns, "syscolumns")
 
         ' Only the column name is selected, so DisplayMember and ValueMember are both "name", and
         ' Item(0) in the Next handler is that name.
-        Me.cboPersonID.DataSource = dsSysobjectsName20.Tables("syscolumns")
+        Me.cboPersonID.DataSource = dsPersonIDColumns.Tables("syscolumns")
         Me.cboPersonID.DisplayMember = "name"
         Me.cboPersonID.ValueMember = "name"
-        Me.cboChnName.DataSource = dsSysobjectsName.Tables("syscolumns")
+        Me.cboChnName.DataSource = dsChnNameColumns.Tables("syscolumns")
         Me.cboChnName.DisplayMember = "name"
         Me.cboChnName.ValueMember = "name"
-        Me.cboEngName.DataSource = dsSysobjectsName1.Tables("syscolumns")
+        Me.cboEngName.DataSource = dsEngNameColumns.Tables("syscolumns")
         Me.cboEngName.DisplayMember = "name"
         Me.cboEngName.ValueMember = "name"
-        Me.cboNickName.DataSource = DsSysobjectsName14.Tables("syscolumns")
+        Me.cboNickName.DataSource = dsNickNameColumns.Tables("syscolumns")
         Me.cboNickName.DisplayMember = "name"
         Me.cboNickName.ValueMember = "name"
-        Me.cboMobile.DataSource = dsSysobjectsName4.Tables("syscolumns")
+        Me.cboMobile.DataSource = dsMobileColumns.Tables("syscolumns")
         Me.cboMobile.DisplayMember = "name"
         Me.cboMobile.ValueMember = "name"
-        Me.cboCompanyName.DataSource = dsSysobjectsName5.Tables("syscolumns")
+        Me.cboCompanyName.DataSource = dsCompanyNameColumns.Tables("syscolumns")
         Me.cboCompanyName.DisplayMember = "name"
         Me.cboCompanyName.ValueMember = "name"
-        Me.cboUnifyNo.DataSource = DsSysobjectsName15.Tables("syscolumns")
+        Me.cboUnifyNo.DataSource = dsUnifyNoColumns.Tables("syscolumns")
         Me.cboUnifyNo.DisplayMember = "name"
         Me.cboUnifyNo.ValueMember = "name"
-        Me.cboURL.DataSource = dsSysobjectsName16.Tables("syscolumns")
+        Me.cboURL.DataSource = dsURLColumns.Tables("syscolumns")
         Me.cboURL.DisplayMember = "name"
         Me.cboURL.ValueMember = "name"
-        Me.cboCompanyEmail.DataSource = dsSysobjectsName17.Tables("syscolumns")
+        Me.cboCompanyEmail.DataSource = dsCompanyEmailColumns.Tables("syscolumns")
         Me.cboCompanyEmail.DisplayMember = "name"
         Me.cboCompanyEmail.ValueMember = "name"
 
-        Me.cboDepartment.DataSource = dsSysobjectsName11.Tables("syscolumns")
+        Me.cboDepartment.DataSource = dsDepartmentColumns.Tables("syscolumns")
         Me.cboDepartment.DisplayMember = "name"
         Me.cboDepartment.ValueMember = "name"
-        Me.cboBossName.DataSource = DsSysobjectsName18.Tables("syscolumns")
+        Me.cboBossName.DataSource = dsBossNameColumns.Tables("syscolumns")
         Me.cboBossName.DisplayMember = "name"
         Me.cboBossName.ValueMember = "name"
-        Me.cboChnTitle.DataSource = dsSysobjectsName19.Tables("syscolumns")
+        Me.cboChnTitle.DataSource = dsChnTitleColumns.Tables("syscolumns")
         Me.cboChnTitle.DisplayMember = "name"
         Me.cboChnTitle.ValueMember = "name"
-        Me.cboEngTitle.DataSource = dsSysobjectsName2.Tables("syscolumns")
+        Me.cboEngTitle.DataSource = dsEngTitleColumns.Tables("syscolumns")
         Me.cboEngTitle.DisplayMember = "name"
         Me.cboEngTitle.ValueMember = "name"
-        Me.cboPost1.DataSource = dsSysobjectsName3.Tables("syscolumns")
+        Me.cboPost1.DataSource = dsPost1Columns.Tables("syscolumns")
         Me.cboPost1.DisplayMember = "name"
         Me.cboPost1.ValueMember = "name"
-        Me.cboConnAddress.DataSource = dsSysobjectsName6.Tables("syscolumns")
+        Me.cboConnAddress.DataSource = dsConnAddressColumns.Tables("syscolumns")
         Me.cboConnAddress.DisplayMember = "name"
         Me.cboConnAddress.ValueMember = "name"
-        Me.cboPost2.DataSource = dsSysobjectsName7.Tables("syscolumns")
+        Me.cboPost2.DataSource = dsPost2Columns.Tables("syscolumns")
         Me.cboPost2.DisplayMember = "name"
         Me.cboPost2.ValueMember = "name"
-        Me.cboHomeAddress.DataSource = dsSysobjectsName8.Tables("syscolumns")
+        Me.cboHomeAddress.DataSource = dsHomeAddressColumns.Tables("syscolumns")
         Me.cboHomeAddress.DisplayMember = "name"
         Me.cboHomeAddress.ValueMember = "name"
-        Me.cboPost3.DataSource = dsSysobjectsName9.Tables("syscolumns")
+        Me.cboPost3.DataSource = dsPost3Columns.Tables("syscolumns")
         Me.cboPost3.DisplayMember = "name"
         Me.cboPost3.ValueMember = "name"
-        Me.cboCompanyAddress.DataSource = dsSysobjectsName10.Tables("syscolumns")
+        Me.cboCompanyAddress.DataSource = dsCompanyAddressColumns.Tables("syscolumns")
         Me.cboCompanyAddress.DisplayMember = "name"
         Me.cboCompanyAddress.ValueMember = "name"
-        Me.cboDayTel.DataSource = dsSysobjectsName12.Tables("syscolumns")
+        Me.cboDayTel.DataSource = dsDayTelColumns.Tables("syscolumns")
         Me.cboDayTel.DisplayMember = "name"
         Me.cboDayTel.ValueMember = "name"
-        Me.cboNightTel.DataSource = dsSysobjectsName22.Tables("syscolumns")
+        Me.cboNightTel.DataSource = dsNightTelColumns.Tables("syscolumns")
         Me.cboNightTel.DisplayMember = "name"
         Me.cboNightTel.ValueMember = "name"
-        Me.cboCompanyTel.DataSource = dsSysobjectsName21.Tables("syscolumns")
+        Me.cboCompanyTel.DataSource = dsCompanyTelColumns.Tables("syscolumns")
         Me.cboCompanyTel.DisplayMember = "name"
         Me.cboCompanyTel.ValueMember = "name"
-        Me.cboFax.DataSource = dsSysobjectsName23.Tables("syscolumns")
+        Me.cboFax.DataSource = dsFaxColumns.Tables("syscolumns")
         Me.cboFax.DisplayMember = "name"
         Me.cboFax.ValueMember = "name"
-        Me.cboIM.DataSource = dsSysobjectsName24.Tables("syscolumns")
+        Me.cboIM.DataSource = dsIMColumns.Tables("syscolumns")
         Me.cboIM.DisplayMember = "name"
         Me.cboIM.ValueMember = "name"
-        Me.cboEmail.DataSource = dsSysobjectsName13.Tables("syscolumns")
+        Me.cboEmail.DataSource = dsEmailColumns.Tables("syscolumns")
         Me.cboEmail.DisplayMember = "name"
         Me.cboEmail.ValueMember = "name"
-        Me.cboICQ.DataSource = dsSysobjectsName25.Tables("syscolumns")
+        Me.cboICQ.DataSource = dsICQColumns.Tables("syscolumns")
         Me.cboICQ.DisplayMember = "name"
         Me.cboICQ.ValueMember = "name"
-        Me.cboMSN.DataSource = dsSysobjectsName26.Tables("syscolumns")
+        Me.cboMSN.DataSource = dsMSNColumns.Tables("syscolumns")
         Me.cboMSN.DisplayMember = "name"
         Me.cboMSN.ValueMember = "name"
-        Me.cboYahoo.DataSource = dsSysobjectsName27.Tables("syscolumns")
+        Me.cboYahoo.DataSource = dsYahooColumns.Tables("syscolumns")
         Me.cboYahoo.DisplayMember = "name"
         Me.cboYahoo.ValueMember = "name"
         ' The field tabs become usable only after a table's columns have been bound.
@@ -343,11 +343,11 @@ Public Class frmSQLServer2
         Dim Drv As DataRowView
 
         Drv = cbxTable.SelectedItem
-        Dim strDBName As String
+        Dim strTableID As String
         ' Item(0) here is the sysobjects id, not the name. It is what RetrieveColumnList matches
         ' against.
-        strDBName = Drv.Row.Item(0).ToString
+        strTableID = Drv.Row.Item(0).ToString
 
-        RetrieveColumnList(strDBName)
+        RetrieveColumnList(strTableID)
     End Sub
 End Class

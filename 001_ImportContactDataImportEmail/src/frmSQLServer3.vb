@@ -155,8 +155,8 @@ Public Class frmSQLServer3
         MyCommand.Fill(DS, "Source")
         Dim dtSource As DataTable = DS.Tables(0)
 
-        Dim aaa As New SQLHelper
-        Dim sum As Integer = aaa.TranserData(dtSource, Me.ProgressBar1, Me.lbProcess)
+        Dim oSQL As New SQLHelper
+        Dim sum As Integer = oSQL.TranserData(dtSource, Me.ProgressBar1, Me.lbProcess)
         ' A negative count skips the summary label and the completion message.
         If sum < 0 Then Exit Sub
 
