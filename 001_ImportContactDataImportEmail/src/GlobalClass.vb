@@ -93,15 +93,15 @@ Public Class SQLHelper
 
                 Select Case keyword
                     Case "server"
-                        Me._server = value
+                        Me.Server = value
                     Case "database"
-                        Me._database = value
+                        Me.DataBase = value
                     Case "integrated security"
-                        Me._authMode = 1
+                        Me.AuthMode = AuthenticationModel.WindowAuth
                     Case "uid"
-                        Me._loginUser = value
+                        Me.LoginUser = value
                     Case "pwd"
-                        Me._password = value
+                        Me.Password = value
                 End Select
             End If
 
@@ -114,7 +114,7 @@ Public Class SQLHelper
     ''' database that Parse stored is not used here.
     ''' </summary>
     Public Function GetConnectionString(ByVal dataBase As String) As String
-        If AuthMode = 1 Then
+        If AuthMode = AuthenticationModel.WindowAuth Then
             Return "server=" & Me.Server & "; " & _
                     "database=" & DataBase & _
                     "; integrated security=SSPI; " & _

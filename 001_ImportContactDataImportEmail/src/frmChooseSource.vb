@@ -19,8 +19,8 @@ Public Class frmChooseSource
         ' Drops an earlier source's settings so no page reloads stale values.
         SetInfo.List.Clear()
         ' This cast works only while the list item order matches the DataSourceType values.
-        SetInfo.SelectDataSource = CType(CShort(Me.ListBox1.SelectedIndex), DataSourceType)
-        Select Case CType(CShort(Me.ListBox1.SelectedIndex), DataSourceType)
+        SetInfo.SelectDataSource = CType(Me.ListBox1.SelectedIndex, DataSourceType)
+        Select Case CType(Me.ListBox1.SelectedIndex, DataSourceType)
             Case DataSourceType.SQLServer
                 Me.ActionForm = GetType(frmSQLServer1)
             Case DataSourceType.Excel
@@ -28,6 +28,6 @@ Public Class frmChooseSource
             Case DataSourceType.Text
                 Me.ActionForm = GetType(frmText1)
         End Select
-        SetInfo.SelectDataSource = CType(CShort(Me.ListBox1.SelectedIndex), DataSourceType)
+        SetInfo.SelectDataSource = CType(Me.ListBox1.SelectedIndex, DataSourceType)
     End Sub
 End Class

@@ -60,7 +60,6 @@ Public Class frmExcel1
 
     Private Sub butTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butTest.Click
         If Me.TestConnection Then
-            Dim dataSourceName As String = Me.txtFileName.Text
             Dim msg As String = "測試連線 Excel工作表成功."
             MessageBox.Show(msg, "訊息", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

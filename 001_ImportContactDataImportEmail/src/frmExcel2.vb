@@ -229,9 +229,6 @@ Public Class frmExcel2
         Me.Size = New System.Drawing.Size(560 + 56, 400)
 
         connectionString = SetInfo.List("ConnectionString").ToString()
-        Dim ehExcel As New ExcelHelper
-        ehExcel.Parse(connectionString)
-        Dim FileName As String = ehExcel.FileName
         Dim SheetName As String = SetInfo.List("SheetName").ToString()
         ' Called before a DataSource is bound, then RetrieveColumns binds oTable.
         DataGrid1.GenerateTableStyles()

@@ -66,7 +66,7 @@ Public Class frmText2
         Dim URL As String = cboURL.SelectedValue.ToString
         Dim CompanyEmail As String = cboCompanyEmail.SelectedValue.ToString
         ' The SetInfo values hold the digits as text, not the item label.
-        Dim Department As String = CType(cboDepartment.SelectedValue.ToString, String)
+        Dim Department As String = cboDepartment.SelectedValue.ToString
 
         Dim idx As Integer = Email.IndexOf("欄")
         ' Items have the form "第 N 欄", with N starting at index 2 and one space before 欄. For "第
@@ -118,7 +118,7 @@ Public Class frmText2
         idx = CompanyEmail.IndexOf("欄")
         CompanyEmail = CompanyEmail.Substring(2, idx - 3)
 
-        idx = CType(Department, String).IndexOf("欄")
+        idx = Department.IndexOf("欄")
         Department = Department.Substring(2, idx - 3)
 
         idx = BossName.IndexOf("欄")
