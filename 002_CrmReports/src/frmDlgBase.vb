@@ -70,7 +70,7 @@ Partial Public Class frmDlgBase
     ''' <summary>
     ''' One handler serves all seven lookup buttons and opens on mouse press, not on click.
     ''' </summary>
-    Private Sub cboRankName_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboLevelNo.MouseDown, cboCategoryNo2.MouseDown, cboCategoryNo1.MouseDown, cboRelationID.MouseDown, cboChnName.MouseDown, cboEndPersonID.MouseDown, cboBegPersonID.MouseDown
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboLevelNo.MouseDown, cboCategoryNo2.MouseDown, cboCategoryNo1.MouseDown, cboRelationID.MouseDown, cboChnName.MouseDown, cboEndPersonID.MouseDown, cboBegPersonID.MouseDown
         ShowSelectForm(sender)
     End Sub
     Private Sub ShowSelectForm(ByVal sender As Object)
@@ -162,7 +162,7 @@ Partial Public Class frmDlgBase
     ''' The dialog itself is handed to ReportForm; its properties return whatever the text boxes
     ''' hold when they are read.
     ''' </summary>
-    Private Sub frmQCF220Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
+    Private Sub frmDlgBase_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
         Dim frm As New ReportForm(CType(Me, Form))
         frm.Show()
     End Sub

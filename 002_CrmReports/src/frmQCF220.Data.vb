@@ -638,7 +638,7 @@ Partial Public Class frmQCF220
 #End Region
 
 
-    Private Sub frmQCF100_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmQCF220_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         SetGridUIFormat(Me.DataGrid1)
         SetGridUIFormat(Me.DataGrid2)

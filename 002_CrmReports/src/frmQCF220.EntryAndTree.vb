@@ -247,7 +247,7 @@ Partial Public Class frmQCF220
         CallAddNo(txPersonID.Text)
     End Sub
 
-    Private Sub txCategoryNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txPersonID.KeyDown
+    Private Sub txPersonID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txPersonID.KeyDown
         Select Case e.KeyCode
             Case Keys.NumPad1 And e.Control, Keys.D1 And e.Control
                 '按Ctrl+1時

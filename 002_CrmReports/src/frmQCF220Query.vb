@@ -89,7 +89,7 @@ Public Class frmQCF220Query
     ''' <summary>
     ''' MouseDown fires for any mouse button and opens the window before the button is released.
     ''' </summary>
-    Private Sub cboRankName_MouseDown(ByVal sender As Object, _
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, _
                                       ByVal e As System.Windows.Forms.MouseEventArgs) _
                 Handles cboChnName.MouseDown, cboEndPersonID.MouseDown, cboBegPersonID.MouseDown, cboCategoryNo1.MouseDown, cboCategoryNo2.MouseDown, cboLevelNo.MouseDown, cboRelationID.MouseDown
         Call ShowSelectForm(sender)

@@ -30,7 +30,7 @@ Public Class frmQCF222Dlg
     End Property
 #End Region
 #Region "Public Method"
-    Private Sub cboRankName_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboEndPersonID.MouseDown, cboChnName.MouseDown, cboBegPersonID.MouseDown, cboRelationID.MouseDown
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboEndPersonID.MouseDown, cboChnName.MouseDown, cboBegPersonID.MouseDown, cboRelationID.MouseDown
         Call ShowSelectForm(sender)
     End Sub
 

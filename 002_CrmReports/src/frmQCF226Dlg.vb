@@ -42,7 +42,7 @@ Partial Public Class frmQCF226Dlg
         End Get
     End Property
 
-    Private Sub cboRankName_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboBegPersonID.MouseDown, cboEndPersonID.MouseDown, cboChnName.MouseDown
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboBegPersonID.MouseDown, cboEndPersonID.MouseDown, cboChnName.MouseDown
         Call ShowSelectForm(sender)
     End Sub
     Private Sub ShowSelectForm(ByVal sender As Object)
@@ -86,7 +86,7 @@ Partial Public Class frmQCF226Dlg
         End Select
         DropForm.Dispose()
     End Sub
-    Private Sub frmQCF222Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
+    Private Sub frmQCF226Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
         ' Show returns at once, so this dialog stays open beside the report.
         Dim RptForm As ReportForm = New ReportForm(Me)
         RptForm.Show()

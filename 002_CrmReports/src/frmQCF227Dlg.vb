@@ -39,7 +39,7 @@ Partial Public Class frmQCF227Dlg
     ''' All four lookup buttons share this handler, and ShowSelectForm tells them apart by control
     ''' name.
     ''' </summary>
-    Private Sub cboRankName_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboBegPersonID.MouseDown, cboChnName.MouseDown, cboEndPersonID.MouseDown, cboEduname.MouseDown
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboBegPersonID.MouseDown, cboChnName.MouseDown, cboEndPersonID.MouseDown, cboEduname.MouseDown
         ShowSelectForm(sender)
 
     End Sub
@@ -99,7 +99,7 @@ Partial Public Class frmQCF227Dlg
         SelectForm.Dispose()
     End Sub
 
-    Private Sub frmQCF222Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
+    Private Sub frmQCF227Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
         ' The viewer is handed this dialog itself, not copies of the filter values.
         Dim rptfrm As New ReportForm(Me)
         rptfrm.Show()

@@ -310,7 +310,7 @@ Public Class frmQCF300
         End If
     End Sub
 
-    Private Sub cboID_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles PersonIdCombo.SelectionChangeCommitted
+    Private Sub PersonIdCombo_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles PersonIdCombo.SelectionChangeCommitted
         txPersonID.Text = PersonIdCombo.SelectedValue
         lblChnName.Text = PersonIdCombo.Text
     End Sub

@@ -30,7 +30,7 @@ Public Class frmQCF300Query
 #Region "未定義之事件"
 
 
-    Private Sub cboRankName_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboChnName.MouseDown, _
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboChnName.MouseDown, _
       cboBegPersonID.MouseDown, cboEndPersonID.MouseDown
         ShowSelectForm(sender)
     End Sub

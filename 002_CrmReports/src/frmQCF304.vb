@@ -192,7 +192,7 @@ Partial Public Class frmQCF304
 
 #Region "Control Event"
     '按下關係編號ComboBox事件處理
-    Private Sub cboRelation_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRelationID.SelectionChangeCommitted
+    Private Sub cboRelationID_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboRelationID.SelectionChangeCommitted
         ' Each combo sits beneath its text box at the same spot, and the text box is narrower, so
         ' only the drop-down arrow shows. Picking an entry copies its value into the bound text
         ' box.

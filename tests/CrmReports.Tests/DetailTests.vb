@@ -170,7 +170,7 @@ Public Class DetailTests
                     q.RunAction("Save")
                     q.RunAction("Edit")
                     q.cboRelationID.SelectedIndex = 0
-                    CrmDriver.Raise(q, "cboRelation_SelectionChangeCommitted", q.cboRelationID, EventArgs.Empty)
+                    CrmDriver.Raise(q, "cboRelationID_SelectionChangeCommitted", q.cboRelationID, EventArgs.Empty)
                     q.RunAction("Save")
                     Assert.Equal({"朋友", "李大華"}, {q.lblRelationName.Text, q.lblChnName.Text})
                     q.RunAction("Print")
@@ -433,7 +433,7 @@ Public Class DetailTests
                 End Sub,
                 Sub(nested)
                     If TypeOf nested Is frmQCF300Query Then
-                        CrmDriver.Raise(nested, "cboRankName_MouseDown", CType(nested, frmQCF300Query).cboBegPersonID, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                        CrmDriver.Raise(nested, "cboBegPersonID_MouseDown", CType(nested, frmQCF300Query).cboBegPersonID, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                         CType(nested, frmQCF300Query).butOK.PerformClick()
                     Else
                         nested.Controls.OfType(Of ListView)().Single().Items(1).Selected = True

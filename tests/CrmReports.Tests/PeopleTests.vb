@@ -108,7 +108,7 @@ Public Class PeopleTests
             CrmDriver.Raise(f, "butFindNo_Click", f.butFindNo, EventArgs.Empty)
             Assert.Equal("P0010", f.txPersonID.Text)
             f.txPersonID.Text = "P0003"
-            CrmDriver.Raise(f, "txCategoryNo_KeyDown", f.txPersonID, New KeyEventArgs(Keys.D1 Or Keys.Control))
+            CrmDriver.Raise(f, "txPersonID_KeyDown", f.txPersonID, New KeyEventArgs(Keys.D1 Or Keys.Control))
             Assert.Equal("P0010", f.txPersonID.Text)
         End Using
     End Sub
@@ -207,7 +207,7 @@ Public Class PeopleTests
                     Dim query As frmQCF220Query = CType(dlg, frmQCF220Query)
                     query.BeginInvoke(New MethodInvoker(
                         Sub()
-                            CrmDriver.Raise(query, "cboRankName_MouseDown", query.cboCategoryNo1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                            CrmDriver.Raise(query, "cboBegPersonID_MouseDown", query.cboCategoryNo1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                             query.butOK.PerformClick()
                         End Sub))
                 End Sub)
