@@ -509,8 +509,8 @@ Partial Public Class frmQCF220
 
     End Sub
 
-    Private Sub CallAddNo(ByVal strCrierial As String)
-        txPersonID.Text = objQCF220.AddNo(strCrierial)
+    Private Sub CallAddNo(ByVal strCriterion As String)
+        txPersonID.Text = objQCF220.AddNo(strCriterion)
     End Sub
     Private Sub SaveMasterData()
         ' Pending control edits must be pushed into the row before UpdateMaster reads the

@@ -31,7 +31,7 @@ Partial Public Class frmQCF227Dlg
     End Property
     Friend ReadOnly Property EduName() As String
         Get
-            Return Me.txEduname.Text
+            Return Me.txEduName.Text
         End Get
     End Property
 
@@ -39,7 +39,7 @@ Partial Public Class frmQCF227Dlg
     ''' All four lookup buttons share this handler, and ShowSelectForm tells them apart by control
     ''' name.
     ''' </summary>
-    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboBegPersonID.MouseDown, cboChnName.MouseDown, cboEndPersonID.MouseDown, cboEduname.MouseDown
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboBegPersonID.MouseDown, cboChnName.MouseDown, cboEndPersonID.MouseDown, cboEduName.MouseDown
         ShowSelectForm(sender)
 
     End Sub

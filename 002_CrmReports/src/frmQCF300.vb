@@ -517,13 +517,13 @@ Public Class frmQCF300
                     If objQCF300.UpdateImage(txPersonID.Text.Trim, ByteBufferFront, ByteBufferBack, txNotes.Text) Then
                         ' LoadPicture rebuilds the dataset and resets the position, so the current
                         ' row is saved here and restored afterwards.
-                        Dim INT As Integer = cm.Position
+                        Dim intPosition As Integer = cm.Position
                         If ShowMSG Then
                             MessageBox.Show("名片更新成功!!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                         CurrImageUpdate = ImageUpdate.ForBrowse
                         LoadPicture()
-                        cm.Position = INT
+                        cm.Position = intPosition
                     Else
                         MessageBox.Show("名片更新失敗!!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If

@@ -81,8 +81,8 @@ Namespace Global.QCRMDBDAL
         ''' trailing digits dropped, the highest number after that prefix plus one, as wide as the
         ''' widest such number (at least four digits).
         ''' </summary>
-        Public Function AddNo(ByVal Criterial As String) As String
-            Dim strPrefix As String = Criterial.Trim.ToUpper.TrimEnd("0123456789".ToCharArray)
+        Public Function AddNo(ByVal Criterion As String) As String
+            Dim strPrefix As String = Criterion.Trim.ToUpper.TrimEnd("0123456789".ToCharArray)
             Dim lngNo As Long = 0
             Dim intWidth As Integer = 4
             For Each dr As DataRow In DBAccess.GetTable("SELECT PersonID FROM QCF220 WHERE PersonID LIKE @p0", strPrefix & "%").Rows
