@@ -84,10 +84,10 @@ Partial Public Class frmDlgBase
         y = Me.Location.Y + Me.GroupBox1.Location.Y + sender.Location.Y + sender.Height
         ' Mid(..., 4) drops the "cbo" prefix, so "cboLevelNo" passes "LevelNo" as the lookup key;
         ' renaming a button changes the key.
-        Dim SelectForm As New frmSelectData(x, y, Mid(CType(sender, Object).name, 4))            '實例化frmSelectData為一新窗體
+        Dim SelectForm As New frmSelectData(x, y, Mid(sender.name, 4))            '實例化frmSelectData為一新窗體
         SelectForm.SetParentForm = Me   '傳遞給frmSelectData一個本窗體的參數
         Dim SendName As String
-        SendName = CType(sender, Object).name      '将sender轉為object類型并獲得它的name
+        SendName = sender.name      '獲得sender的name
         ' These cases must match the button names set in the designer, or the click opens nothing
         ' useful.
         Select Case SendName
@@ -163,7 +163,7 @@ Partial Public Class frmDlgBase
     ''' hold when they are read.
     ''' </summary>
     Private Sub frmDlgBase_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
-        Dim frm As New ReportForm(CType(Me, Form))
+        Dim frm As New ReportForm(Me)
         frm.Show()
     End Sub
 

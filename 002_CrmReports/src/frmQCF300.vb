@@ -61,7 +61,7 @@ Public Class frmQCF300
         NewPersonID = ""
         OldPersonID = ""
         NewPersonID = txBox.Text.ToUpper
-        Select Case CType(txBox, Control).Name
+        Select Case txBox.Name
             Case "txPersonID"
                 If txPersonID.Text = "" Then
                     lblChnName.Text = ""
@@ -426,11 +426,11 @@ Public Class frmQCF300
         intDestWidth = CInt(IIf(bmpFront.Width >= 355, 355, bmpFront.Width))
         intDestHeight = CInt(IIf(bmpFront.Height >= 217, 217, bmpFront.Height))
 
-        modifyBmp = New Bitmap(CInt(intDestWidth), CInt(intDestHeight))
+        modifyBmp = New Bitmap(intDestWidth, intDestHeight)
         g = Graphics.FromImage(modifyBmp)
         g.DrawImage(bmpFront, intDx, intDy, _
-                    CInt(intDestWidth), _
-                    CInt(intDestHeight))
+                    intDestWidth, _
+                    intDestHeight)
         g.Dispose()
 
         picFront.Image = modifyBmp
@@ -452,11 +452,11 @@ Public Class frmQCF300
         intDestWidth = CInt(IIf(bmpBack.Width >= 355, 355, bmpBack.Width))
         intDestHeight = CInt(IIf(bmpBack.Height >= 217, 217, bmpBack.Height))
 
-        modifyBmp = New Bitmap(CInt(intDestWidth), CInt(intDestHeight))
+        modifyBmp = New Bitmap(intDestWidth, intDestHeight)
         g = Graphics.FromImage(modifyBmp)
         g.DrawImage(bmpBack, intDx, intDy, _
-                    CInt(intDestWidth), _
-                    CInt(intDestHeight))
+                    intDestWidth, _
+                    intDestHeight)
         g.Dispose()
 
         picBack.Image = modifyBmp
