@@ -79,7 +79,7 @@ Partial Public Class PersonExperienceForm
             frm.BegID = _CurrPersonID
             frm.EndID = _CurrPersonID
         End If
-        Dim dResult As DialogResult = frm.ShowDialog()
+        frm.ShowDialog()
         frm.Dispose()
     End Sub
 

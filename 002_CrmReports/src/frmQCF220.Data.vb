@@ -219,10 +219,9 @@ Partial Public Class frmQCF220
 
     Protected Overrides Sub RunPrintReport()
 
-        Dim rst As System.Windows.Forms.DialogResult
         Dim dlg As New frmQCF220Dlg
 
-        rst = dlg.ShowDialog()
+        dlg.ShowDialog()
         dlg.Dispose()
     End Sub
 

@@ -380,8 +380,7 @@ Partial Public Class frmQCF220
             ' Substring(3) strips the "cbo" prefix, so cboCompanyName asks for "CompanyName". The
             ' returned DataSet needs a QCF220 table with a column of that name.
             Dim s As String = currcbo.Name.Substring(3)
-            Dim ds As New DataSet
-            ds = objQCF220.CreateDs(s)
+            Dim ds As DataSet = objQCF220.CreateDs(s)
             currcbo.DataSource = ds
             currcbo.ValueMember = "QCF220." & s
         End If
@@ -495,7 +494,6 @@ Partial Public Class frmQCF220
     Private Sub ucTree_AfterSelect(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinTree.SelectEventArgs) Handles ucTree.AfterSelect
         If Not ucTree.ActiveNode.DataKey Is Nothing Then
             Dim currPersonID As String
-            Dim CurrFieldName As String = ""
             currPersonID = ucTree.ActiveNode.DataKey
             MoveTree()
             ' The selection is changed between MoveTree and AfterMoveTree, the same pair used when
@@ -510,8 +508,7 @@ Partial Public Class frmQCF220
         Dim UcAppear2 As New Infragistics.Win.Appearance
         Dim UcAppear3 As New Infragistics.Win.Appearance
         Dim UcAppear4 As New Infragistics.Win.Appearance
-        Dim ds As New DataSet
-        ds = objQCF220.GetAuthorization
+        Dim ds As DataSet = objQCF220.GetAuthorization
 
         UcAppear1.Image = 1
         UcAppear2.Image = 0

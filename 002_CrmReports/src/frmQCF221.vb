@@ -185,9 +185,6 @@ Public Class frmQCF221
 
     Private Sub AutoUpDateImage(Optional ByVal ShowMSG As Boolean = True)
 
-        Dim intPosition As Integer
-
-
         Try
             If CurrImageUpdate = ImageUpdate.ForAdd Then
                 If objQCF221.InsertImage(txPersonID.Text.Trim, ByteBuffer) Then
@@ -202,7 +199,6 @@ Public Class frmQCF221
                     MessageBox.Show("相片更新失敗!!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else
                     If objQCF221.UpdateImage(txPersonID.Text.Trim, ByteBuffer) Then
-                        intPosition = cm.Position
                         If ShowMSG Then MessageBox.Show("相片更新成功!!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         DialogResult = DialogResult.OK
                     Else

@@ -46,12 +46,10 @@ Partial Public Class frmQCF226Dlg
         Call ShowSelectForm(sender)
     End Sub
     Private Sub ShowSelectForm(ByVal sender As Object)
-        Dim n1 As Integer = Me.Location.X
-        Dim X As Integer = n1 + GroupBox1.Location.X + txBegID.Location.X
-        Dim n2 As Integer = Me.Location.Y
+        Dim X As Integer = Me.Location.X + GroupBox1.Location.X + txBegID.Location.X
         ' Late-bound on sender, so this needs Option Strict Off. The lookup opens just under the
         ' clicked button, but X always lines up with the staff number column.
-        Dim y As Integer = n2 + GroupBox1.Location.Y + sender.Location.Y + sender.Height
+        Dim y As Integer = Me.Location.Y + GroupBox1.Location.Y + sender.Location.Y + sender.Height
         ' Mid is 1-based, so this drops the three-letter "cbo" prefix and passes e.g.
         ' "BegPersonID" to the lookup; renaming a button changes that value.
         Dim DropForm As frmSelectData = New frmSelectData(X, y, Mid(sender.name, 4))

@@ -127,9 +127,7 @@ Public Class frmQCF300
         txNotes.Text = ""
     End Sub
     Private Sub ulToolbar_ToolClick(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles ulToolbar.ToolClick
-        Dim TBtn As Infragistics.Win.UltraWinToolbars.StateButtonTool
         Dim dlg As frmQCF300Query
-        Dim objCurrencyManager As CurrencyManager
         Select Case e.Tool.Key
             Case "AddNew"
                 RunAddNew()
@@ -167,13 +165,11 @@ Public Class frmQCF300
                 SetToolbarState()
             Case "MovePrevious"
                 If cm.Position = 0 Then Exit Sub
-                objCurrencyManager = Me.cm
-                objCurrencyManager.Position -= 1
+                cm.Position -= 1
                 SetToolbarState()
             Case "MoveNext"
                 If cm.Position = cm.Count Then Exit Sub
-                objCurrencyManager = Me.cm
-                objCurrencyManager.Position += 1
+                cm.Position += 1
                 SetToolbarState()
             Case "MoveLast"
                 ' Count is clamped to the last row by CurrencyManager.
@@ -227,7 +223,6 @@ Public Class frmQCF300
             Case Else
                 Refresh = True
                 Search = True
-                Search = True
                 Add = True
                 ' cm is Nothing before the first load, and Position is -1 when there are no rows.
                 ' In either case only Search, Refresh and AddNew are enabled.
@@ -273,7 +268,6 @@ Public Class frmQCF300
     Private Sub frmQCF300_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim bmp As Image = PictureBox1.Image
         Dim ms As New System.IO.MemoryStream
-        Dim intQuality As Integer = 1
         bmp.Save(ms, bmp.RawFormat)
         ' GetBuffer returns the whole underlying buffer, which can be longer than the bytes
         ' actually written.

@@ -35,7 +35,6 @@ Partial Public Class frmQCF302
     Protected Overrides Sub RunLoadData()
         Dim ctl As Object
         Dim obj As TextBox
-        Dim i As QBOSSIDAL.IDAL
 
         'Master
         Me.objQCF302.BegID = _CurrPersonID
@@ -80,8 +79,7 @@ Partial Public Class frmQCF302
         Me.bmMaster = Me.BindingContext(Me.dsQCF302, "QCF302")
 
         'Controll Setting
-        i = Me.objQCF302
-        InitDataAccessObject(Me.dsQCF302, "QCF302", i)
+        InitDataAccessObject(Me.dsQCF302, "QCF302", Me.objQCF302)
 
         Me.txKinName.Focus()
 
@@ -101,14 +99,13 @@ Partial Public Class frmQCF302
 
     Protected Overrides Sub RunPrintReport()
         Dim dialog As frmQCF225Dlg
-        Dim dr As System.Windows.Forms.DialogResult
 
         dialog = New frmQCF225Dlg()
         If _CurrPersonID <> "" Then
             dialog.BegID = _CurrPersonID
             dialog.EndID = _CurrPersonID
         End If
-        dr = dialog.ShowDialog()
+        dialog.ShowDialog()
         dialog.Dispose()
 
     End Sub

@@ -41,7 +41,6 @@ Partial Public Class frmQCF304
     Protected Overrides Sub RunLoadData()
         Dim objControl As Object
         Dim DataLinkTextBox As TextBox
-        Dim objDAL As QBOSSIDAL.IDAL
 
         'Step1.設定Data Access object相關參數
         objQCF304.BegID = _CurrPersonID
@@ -98,8 +97,7 @@ Partial Public Class frmQCF304
         bmMaster = Me.BindingContext(dsQCF304, "QCF304")
 
         'Step5.呼叫底層InitDataAccessObject方法
-        objDAL = objQCF304
-        InitDataAccessObject(dsQCF304, "QCF304", objDAL)
+        InitDataAccessObject(dsQCF304, "QCF304", objQCF304)
 
         txRelationID.Focus()
     End Sub
@@ -116,13 +114,12 @@ Partial Public Class frmQCF304
     '資料列印
     Protected Overrides Sub RunPrintReport()
         Dim form222Dlg As New frmQCF222Dlg
-        Dim result As DialogResult
         ' With no current person the dialog opens without a preset range.
         If _CurrPersonID <> "" Then
             form222Dlg.BegID = _CurrPersonID
             form222Dlg.EndID = _CurrPersonID
         End If
-        result = form222Dlg.ShowDialog()
+        form222Dlg.ShowDialog()
         form222Dlg.Dispose()
     End Sub
 

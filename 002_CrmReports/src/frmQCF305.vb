@@ -44,7 +44,6 @@ Public Class frmQCF305
     Protected Overrides Sub RunLoadData()
         Dim objTextBox As System.Windows.Forms.TextBox
         Dim ctrControl As Object
-        Dim objIDAL As QBOSSIDAL.IDAL
         Dim objDatatable As DataTable
 
         '設定DataAdapter查詢所需要的參數
@@ -102,8 +101,7 @@ Public Class frmQCF305
         Me.bmMaster = Me.BindingContext(Me.dsQCF305, "QCF305")
 
         '載入[資料是否存在]資訊
-        objIDAL = Me.objQCF305
-        Me.InitDataAccessObject(Me.dsQCF305, "QCF305", objIDAL)
+        Me.InitDataAccessObject(Me.dsQCF305, "QCF305", Me.objQCF305)
 
         Me.txEduNo.Focus()
     End Sub
@@ -140,7 +138,6 @@ Public Class frmQCF305
     ''' </remarks>
     Protected Overrides Sub RunPrintReport()
         Dim frmQCF227Dlg As frmQCF227Dlg
-        Dim DialogResult As System.Windows.Forms.DialogResult
 
         '呼叫出查詢條件輸入畫面
         frmQCF227Dlg = New frmQCF227Dlg
@@ -150,7 +147,7 @@ Public Class frmQCF305
             frmQCF227Dlg.EndID = Me._CurrPersonID
         End If
 
-        DialogResult = frmQCF227Dlg.ShowDialog()
+        frmQCF227Dlg.ShowDialog()
         frmQCF227Dlg.Dispose()
 
     End Sub
