@@ -72,11 +72,8 @@ Public Class frmQCF221
 
     Private Function ReadFile(ByVal myFileName As String) As Byte()
 
-        Dim Extention As String
         Dim curFile As System.IO.Stream
 
-        Extention = myFileName
-        Extention = IIf(Extention.LastIndexOf(".") > -1, Extention.Substring(Extention.LastIndexOf(".") + 1), "")
         curFile = OpenFileDialog1.OpenFile
         If Not (curFile Is Nothing) Then
             Dim curFileSize As Long

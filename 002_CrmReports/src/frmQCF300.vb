@@ -457,13 +457,8 @@ Public Class frmQCF300
 
     End Sub
     Private Function ReadFile(ByVal myFileName As String) As Byte()
-        Dim strinfo As String = myFileName
         Dim fs As System.IO.Stream
-        Dim strinfolist As String = ""
 
-        If strinfo.LastIndexOf(".") > -1 Then
-            strinfolist = strinfo.Substring(strinfo.LastIndexOf(".") + 1)
-        End If
         ' The file is read through the dialog's OpenFile, not from myFileName.
         fs = OpenFileDialog1.OpenFile()
 
