@@ -96,12 +96,12 @@ Partial Public Class frmQCF226Dlg
     ''' </summary>
     Private Sub dtBegDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtBegDate.ValueChanged, dtEndDate.ValueChanged
         Dim aPub As New QCRMDBDAL.Utility
-        Dim BegDateValue As String = aPub.FormatDateString(sender.text)
+        Dim PickedDate As String = aPub.FormatDateString(sender.text)
         Select Case CType(sender, DateTimePicker).Name
             Case "dtBegDate"
-                txBegDate.Text = BegDateValue
+                txBegDate.Text = PickedDate
             Case "dtEndDate"
-                txEndDate.Text = BegDateValue
+                txEndDate.Text = PickedDate
         End Select
     End Sub
 End Class
