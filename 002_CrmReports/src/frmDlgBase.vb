@@ -70,7 +70,7 @@ Partial Public Class frmDlgBase
     ''' <summary>
     ''' One handler serves all seven lookup buttons and opens on mouse press, not on click.
     ''' </summary>
-    Private Sub cboRankName_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboLevelNo.MouseDown, cboCategoryNo2.MouseDown, cboCategoryNo1.MouseDown, cboRelationID.MouseDown, cboChnName.MouseDown, cboEndPersonID.MouseDown, cboBegPersonID.MouseDown
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboLevelNo.MouseDown, cboCategoryNo2.MouseDown, cboCategoryNo1.MouseDown, cboRelationID.MouseDown, cboChnName.MouseDown, cboEndPersonID.MouseDown, cboBegPersonID.MouseDown
         ShowSelectForm(sender)
     End Sub
     Private Sub ShowSelectForm(ByVal sender As Object)
@@ -84,10 +84,10 @@ Partial Public Class frmDlgBase
         y = Me.Location.Y + Me.GroupBox1.Location.Y + sender.Location.Y + sender.Height
         ' Mid(..., 4) drops the "cbo" prefix, so "cboLevelNo" passes "LevelNo" as the lookup key;
         ' renaming a button changes the key.
-        Dim SelectForm As New frmSelectData(x, y, Mid(CType(sender, Object).name, 4))            '實例化frmSelectData為一新窗體
+        Dim SelectForm As New frmSelectData(x, y, Mid(sender.name, 4))            '實例化frmSelectData為一新窗體
         SelectForm.SetParentForm = Me   '傳遞給frmSelectData一個本窗體的參數
         Dim SendName As String
-        SendName = CType(sender, Object).name      '将sender轉為object類型并獲得它的name
+        SendName = sender.name      '獲得sender的name
         ' These cases must match the button names set in the designer, or the click opens nothing
         ' useful.
         Select Case SendName
@@ -162,8 +162,8 @@ Partial Public Class frmDlgBase
     ''' The dialog itself is handed to ReportForm; its properties return whatever the text boxes
     ''' hold when they are read.
     ''' </summary>
-    Private Sub frmQCF220Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
-        Dim frm As New ReportForm(CType(Me, Form))
+    Private Sub frmDlgBase_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
+        Dim frm As New ReportForm(Me)
         frm.Show()
     End Sub
 

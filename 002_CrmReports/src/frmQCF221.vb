@@ -72,11 +72,8 @@ Public Class frmQCF221
 
     Private Function ReadFile(ByVal myFileName As String) As Byte()
 
-        Dim Extention As String
         Dim curFile As System.IO.Stream
 
-        Extention = myFileName
-        Extention = IIf(Extention.LastIndexOf(".") > -1, Extention.Substring(Extention.LastIndexOf(".") + 1), "")
         curFile = OpenFileDialog1.OpenFile
         If Not (curFile Is Nothing) Then
             Dim curFileSize As Long
@@ -185,9 +182,6 @@ Public Class frmQCF221
 
     Private Sub AutoUpDateImage(Optional ByVal ShowMSG As Boolean = True)
 
-        Dim intPosition As Integer
-
-
         Try
             If CurrImageUpdate = ImageUpdate.ForAdd Then
                 If objQCF221.InsertImage(txPersonID.Text.Trim, ByteBuffer) Then
@@ -202,7 +196,6 @@ Public Class frmQCF221
                     MessageBox.Show("相片更新失敗!!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Else
                     If objQCF221.UpdateImage(txPersonID.Text.Trim, ByteBuffer) Then
-                        intPosition = cm.Position
                         If ShowMSG Then MessageBox.Show("相片更新成功!!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         DialogResult = DialogResult.OK
                     Else

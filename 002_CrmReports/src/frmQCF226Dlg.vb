@@ -42,16 +42,14 @@ Partial Public Class frmQCF226Dlg
         End Get
     End Property
 
-    Private Sub cboRankName_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboBegPersonID.MouseDown, cboEndPersonID.MouseDown, cboChnName.MouseDown
+    Private Sub cboBegPersonID_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboBegPersonID.MouseDown, cboEndPersonID.MouseDown, cboChnName.MouseDown
         Call ShowSelectForm(sender)
     End Sub
     Private Sub ShowSelectForm(ByVal sender As Object)
-        Dim n1 As Integer = Me.Location.X
-        Dim X As Integer = n1 + GroupBox1.Location.X + txBegID.Location.X
-        Dim n2 As Integer = Me.Location.Y
+        Dim X As Integer = Me.Location.X + GroupBox1.Location.X + txBegID.Location.X
         ' Late-bound on sender, so this needs Option Strict Off. The lookup opens just under the
         ' clicked button, but X always lines up with the staff number column.
-        Dim y As Integer = n2 + GroupBox1.Location.Y + sender.Location.Y + sender.Height
+        Dim y As Integer = Me.Location.Y + GroupBox1.Location.Y + sender.Location.Y + sender.Height
         ' Mid is 1-based, so this drops the three-letter "cbo" prefix and passes e.g.
         ' "BegPersonID" to the lookup; renaming a button changes that value.
         Dim DropForm As frmSelectData = New frmSelectData(X, y, Mid(sender.name, 4))
@@ -86,7 +84,7 @@ Partial Public Class frmQCF226Dlg
         End Select
         DropForm.Dispose()
     End Sub
-    Private Sub frmQCF222Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
+    Private Sub frmQCF226Dlg_PrintOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.PrintOK_Click
         ' Show returns at once, so this dialog stays open beside the report.
         Dim RptForm As ReportForm = New ReportForm(Me)
         RptForm.Show()
@@ -98,12 +96,12 @@ Partial Public Class frmQCF226Dlg
     ''' </summary>
     Private Sub dtBegDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtBegDate.ValueChanged, dtEndDate.ValueChanged
         Dim aPub As New QCRMDBDAL.Utility
-        Dim BegDateValue As String = aPub.FormatDateString(sender.text)
+        Dim PickedDate As String = aPub.FormatDateString(sender.text)
         Select Case CType(sender, DateTimePicker).Name
             Case "dtBegDate"
-                txBegDate.Text = BegDateValue
+                txBegDate.Text = PickedDate
             Case "dtEndDate"
-                txEndDate.Text = BegDateValue
+                txEndDate.Text = PickedDate
         End Select
     End Sub
 End Class

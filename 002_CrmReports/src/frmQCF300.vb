@@ -61,7 +61,7 @@ Public Class frmQCF300
         NewPersonID = ""
         OldPersonID = ""
         NewPersonID = txBox.Text.ToUpper
-        Select Case CType(txBox, Control).Name
+        Select Case txBox.Name
             Case "txPersonID"
                 If txPersonID.Text = "" Then
                     lblChnName.Text = ""
@@ -127,9 +127,7 @@ Public Class frmQCF300
         txNotes.Text = ""
     End Sub
     Private Sub ulToolbar_ToolClick(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinToolbars.ToolClickEventArgs) Handles ulToolbar.ToolClick
-        Dim TBtn As Infragistics.Win.UltraWinToolbars.StateButtonTool
         Dim dlg As frmQCF300Query
-        Dim objCurrencyManager As CurrencyManager
         Select Case e.Tool.Key
             Case "AddNew"
                 RunAddNew()
@@ -167,13 +165,11 @@ Public Class frmQCF300
                 SetToolbarState()
             Case "MovePrevious"
                 If cm.Position = 0 Then Exit Sub
-                objCurrencyManager = Me.cm
-                objCurrencyManager.Position -= 1
+                cm.Position -= 1
                 SetToolbarState()
             Case "MoveNext"
                 If cm.Position = cm.Count Then Exit Sub
-                objCurrencyManager = Me.cm
-                objCurrencyManager.Position += 1
+                cm.Position += 1
                 SetToolbarState()
             Case "MoveLast"
                 ' Count is clamped to the last row by CurrencyManager.
@@ -227,7 +223,6 @@ Public Class frmQCF300
             Case Else
                 Refresh = True
                 Search = True
-                Search = True
                 Add = True
                 ' cm is Nothing before the first load, and Position is -1 when there are no rows.
                 ' In either case only Search, Refresh and AddNew are enabled.
@@ -273,7 +268,6 @@ Public Class frmQCF300
     Private Sub frmQCF300_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim bmp As Image = PictureBox1.Image
         Dim ms As New System.IO.MemoryStream
-        Dim intQuality As Integer = 1
         bmp.Save(ms, bmp.RawFormat)
         ' GetBuffer returns the whole underlying buffer, which can be longer than the bytes
         ' actually written.
@@ -310,7 +304,7 @@ Public Class frmQCF300
         End If
     End Sub
 
-    Private Sub cboID_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles PersonIdCombo.SelectionChangeCommitted
+    Private Sub PersonIdCombo_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles PersonIdCombo.SelectionChangeCommitted
         txPersonID.Text = PersonIdCombo.SelectedValue
         lblChnName.Text = PersonIdCombo.Text
     End Sub
@@ -426,11 +420,11 @@ Public Class frmQCF300
         intDestWidth = CInt(IIf(bmpFront.Width >= 355, 355, bmpFront.Width))
         intDestHeight = CInt(IIf(bmpFront.Height >= 217, 217, bmpFront.Height))
 
-        modifyBmp = New Bitmap(CInt(intDestWidth), CInt(intDestHeight))
+        modifyBmp = New Bitmap(intDestWidth, intDestHeight)
         g = Graphics.FromImage(modifyBmp)
         g.DrawImage(bmpFront, intDx, intDy, _
-                    CInt(intDestWidth), _
-                    CInt(intDestHeight))
+                    intDestWidth, _
+                    intDestHeight)
         g.Dispose()
 
         picFront.Image = modifyBmp
@@ -452,24 +446,19 @@ Public Class frmQCF300
         intDestWidth = CInt(IIf(bmpBack.Width >= 355, 355, bmpBack.Width))
         intDestHeight = CInt(IIf(bmpBack.Height >= 217, 217, bmpBack.Height))
 
-        modifyBmp = New Bitmap(CInt(intDestWidth), CInt(intDestHeight))
+        modifyBmp = New Bitmap(intDestWidth, intDestHeight)
         g = Graphics.FromImage(modifyBmp)
         g.DrawImage(bmpBack, intDx, intDy, _
-                    CInt(intDestWidth), _
-                    CInt(intDestHeight))
+                    intDestWidth, _
+                    intDestHeight)
         g.Dispose()
 
         picBack.Image = modifyBmp
 
     End Sub
     Private Function ReadFile(ByVal myFileName As String) As Byte()
-        Dim strinfo As String = myFileName
         Dim fs As System.IO.Stream
-        Dim strinfolist As String = ""
 
-        If strinfo.LastIndexOf(".") > -1 Then
-            strinfolist = strinfo.Substring(strinfo.LastIndexOf(".") + 1)
-        End If
         ' The file is read through the dialog's OpenFile, not from myFileName.
         fs = OpenFileDialog1.OpenFile()
 
@@ -517,13 +506,13 @@ Public Class frmQCF300
                     If objQCF300.UpdateImage(txPersonID.Text.Trim, ByteBufferFront, ByteBufferBack, txNotes.Text) Then
                         ' LoadPicture rebuilds the dataset and resets the position, so the current
                         ' row is saved here and restored afterwards.
-                        Dim INT As Integer = cm.Position
+                        Dim intPosition As Integer = cm.Position
                         If ShowMSG Then
                             MessageBox.Show("名片更新成功!!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                         CurrImageUpdate = ImageUpdate.ForBrowse
                         LoadPicture()
-                        cm.Position = INT
+                        cm.Position = intPosition
                     Else
                         MessageBox.Show("名片更新失敗!!", "訊息", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     End If

@@ -219,10 +219,9 @@ Partial Public Class frmQCF220
 
     Protected Overrides Sub RunPrintReport()
 
-        Dim rst As System.Windows.Forms.DialogResult
         Dim dlg As New frmQCF220Dlg
 
-        rst = dlg.ShowDialog()
+        dlg.ShowDialog()
         dlg.Dispose()
     End Sub
 
@@ -509,8 +508,8 @@ Partial Public Class frmQCF220
 
     End Sub
 
-    Private Sub CallAddNo(ByVal strCrierial As String)
-        txPersonID.Text = objQCF220.AddNo(strCrierial)
+    Private Sub CallAddNo(ByVal strCriterion As String)
+        txPersonID.Text = objQCF220.AddNo(strCriterion)
     End Sub
     Private Sub SaveMasterData()
         ' Pending control edits must be pushed into the row before UpdateMaster reads the
@@ -638,7 +637,7 @@ Partial Public Class frmQCF220
 #End Region
 
 
-    Private Sub frmQCF100_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmQCF220_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         SetGridUIFormat(Me.DataGrid1)
         SetGridUIFormat(Me.DataGrid2)
